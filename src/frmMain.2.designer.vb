@@ -1,0 +1,49 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents conMain As System.Windows.Forms.SplitContainer
+    Friend WithEvents expFolders As ExpTreeLib.ExpTree
+    Friend WithEvents imgFileIconsL As System.Windows.Forms.ImageList
+    Friend WithEvents statInfo As System.Windows.Forms.StatusStrip
+    Friend WithEvents statProgress As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents statModified As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents statCreated As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents statSize As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lstFiles As System.Windows.Forms.ListView
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FilenameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LastModifiedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents fsUpdates As System.IO.FileSystemWatcher
+    Friend WithEvents fsSelectedFolder As System.IO.FileSystemWatcher
+    Friend WithEvents fsScans As System.IO.FileSystemWatcher
+    Friend WithEvents systray As System.Windows.Forms.NotifyIcon
+    Friend WithEvents ctxSystray As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctxFiles As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents filesOpen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents filesDuplicate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents filesRename As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents filesDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents filesCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents filesPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolbar As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents CheckAllFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UncheckAllFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CheckAllSelectedFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UncheckSelectedFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ListCheckedFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,357 @@
+Imports System.IO
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Structure paddingType
+        Dim foldersW As Integer
+        Dim foldersH As Integer
+        Dim filesH As Integer
+        Dim filesW As Integer
+    End Structure
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        seriouslyExit = True
+        closeProgram()
+    End Sub
+    ''' <summary>
+    ''' Options are saved only on a real exit. Hiding to the tray keeps the process and its watchers
+    ''' running.
+    ''' </summary>
+    Sub closeProgram()
+        If seriouslyExit = True Then
+            saveOptions()
+            Application.Exit()
+        Else
+            If options.misc.showSysTrayWarning = True Then
+                frmSystrayWarning.ShowDialog()
+            End If
+            Me.ShowInTaskbar = False
+            Me.Hide()
+        End If
+
+    End Sub
+
+    Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsToolStripMenuItem.Click
+        'Show the options form and set the options based on the values the user selected
+        If frmOptions.ShowDialog() = DialogResult.OK Then
+            options.scansFrom = frmOptions.txtOptionsFrom.Text
+            options.scansTo = frmOptions.txtOptionsTo.Text
+            options.removeXST = frmOptions.chkOptionsIgnoreXST.Checked
+            options.filenamePrompt = frmOptions.chkOptionsFilenamePrompt.Checked
+            options.cache.location = frmOptions.txtOptionsCacheLocation.Text
+            options.cache.refresh = frmOptions.numOptionsRefreshTime.Value
+            options.cache.showThumbnails = frmOptions.chkOptionsShowThumbnails.Checked
+            options.misc.autoEditPDFs = frmOptions.chkAutoEdit.Checked
+            options.misc.showSysTrayWarning = frmOptions.chkSystrayWarning.Checked
+            'clear toolbar buttons
+            Dim intI As Integer
+            ' Remove from the end back to index 3 so the indices still to be removed don't shift.
+            ' The first three toolbar items stay; the rest are rebuilt from options.programs.
+            For intI = toolbar.Items.Count - 1 To 3 Step -1
+                toolbar.Items.RemoveAt(intI)
+            Next
+            'load toolbar buttons
+            Dim toolButton As ToolStripItem
+            Dim intTmp As Integer
+            For intI = 0 To options.programs.Length - 1
+                If options.programs(intI).desc <> "" Then
+                    ' Only programs with a description get a button. Tag holds the index into
+                    ' options.programs, not the button's position on the toolbar.
+                    toolButton = toolbar.Items.Add("", Nothing, AddressOf toolbarClicked)
+                    toolButton.Tag = intI
+                    toolButton.ToolTipText = options.programs(intI).desc
+                    If options.programs(intI).iconImage = True Then
+                        toolButton.Image = Image.FromFile(options.programs(intI).icon)
+                    Else
+                        ' A quoted command takes its path from between the first and second quote.
+                        ' For "C:\a b\x.exe" /p the closing quote is at 12, so Substring(1, 11)
+                        ' gives C:\a b\x.exe.
+                        If options.programs(intI).cmd.Chars(0) = Chr(34) Then
+                            intTmp = options.programs(intI).cmd.IndexOf(Chr(34), 1)
+                            toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, intTmp - 1)).ToBitmap
+                        Else
+                            Try
+                                ' An unquoted command uses the text before the first space. If no
+                                ' icon can be read from it, the button shows this program's own
+                                ' icon.
+                                toolButton.Image = Icon.ExtractAssociatedIcon(Split(options.programs(intI).cmd, " ")(0)).ToBitmap
+                            Catch
+                                toolButton.Image = Icon.ExtractAssociatedIcon(Application.ExecutablePath).ToBitmap
+                            End Try
+                        End If
+                    End If
+                End If
+            Next
+        End If
+    End Sub
+    ''' <summary>
+    ''' Closing the window is cancelled unless Exit was chosen from the menu. closeProgram then
+    ''' hides the form to the tray.
+    ''' </summary>
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If seriouslyExit = True Then
+            e.Cancel = False
+        Else
+            e.Cancel = True
+        End If
+        closeProgram()
+    End Sub
+
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'Disable AutoArrange on the listview
+        lstFiles.AutoArrange = False
+
+        'Initialization
+        paddings.foldersW = 10
+        paddings.foldersH = 10
+        ' These paddings are subtracted from the split panels' sizes in resizeControls. The file
+        ' list loses 67 pixels of height.
+        paddings.filesH = 67
+        paddings.filesW = 10
+        readOptions()
+
+        ' fsUpdates starts on scansTo and is moved to whichever folder is selected later.
+        fsUpdates.Path = options.scansTo
+        expFolders.ExpandANode(options.scansTo)
+        If options.scansTo <> "" Then
+            fsUpdates.NotifyFilter = IO.NotifyFilters.FileName Or IO.NotifyFilters.DirectoryName
+            fsSelectedFolder.NotifyFilter = IO.NotifyFilters.FileName Or IO.NotifyFilters.DirectoryName
+        End If
+        If Directory.Exists(options.scansFrom) Then
+            fsScans.Path = options.scansFrom
+
+            fsScans.NotifyFilter = IO.NotifyFilters.FileName
+        End If
+
+        ' Files already in scansFrom at startup are passed to newScanFound, not only the ones the
+        ' watcher reports later. This needs both folders set.
+        If options.scansTo <> "" AndAlso options.scansFrom <> "" Then
+            For Each newFile As String In Directory.GetFiles(options.scansFrom)
+                newScanFound(newFile)
+            Next
+        End If
+
+        Me.statModified.Text = ""
+        Me.statCreated.Text = ""
+        Me.statSize.Text = ""
+        Me.statName.Text = ""
+
+        ' The cache folder is created before any thumbnails are requested.
+        If Directory.Exists(options.cache.location) = False Then
+            MkDir(options.cache.location)
+        End If
+
+        'load toolbar buttons
+        Dim toolButton As ToolStripItem
+        Dim intTmp As Integer
+        For intI As Integer = 0 To options.programs.Length - 1
+            If options.programs(intI).desc <> "" Then
+                toolButton = toolbar.Items.Add("", Nothing, AddressOf toolbarClicked)
+                toolButton.Tag = intI
+                toolButton.ToolTipText = options.programs(intI).desc
+                If options.programs(intI).iconImage = True Then
+                    toolButton.Image = Image.FromFile(options.programs(intI).icon)
+                Else
+                    If options.programs(intI).cmd.Chars(0) = Chr(34) Then
+                        intTmp = options.programs(intI).cmd.IndexOf(Chr(34), 1)
+                        toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, intTmp - 1)).ToBitmap
+                    Else
+                        Try
+                            toolButton.Image = Icon.ExtractAssociatedIcon(Split(options.programs(intI).cmd, " ")(0)).ToBitmap
+                        Catch
+                            toolButton.Image = Icon.ExtractAssociatedIcon(Application.ExecutablePath).ToBitmap
+                        End Try
+                    End If
+                End If
+            End If
+        Next
+        'hide if the program is loaded from startup
+        If Environment.GetCommandLineArgs.Length > 1 Then
+            If Environment.GetCommandLineArgs(1).ToLower <> "hide" Then
+                Me.Show()
+                Me.ShowInTaskbar = True
+                Me.WindowState = FormWindowState.Maximized
+                lstFiles.Update()
+            End If
+        Else
+            Me.Show()
+            Me.ShowInTaskbar = True
+            Me.WindowState = FormWindowState.Maximized
+            lstFiles.Update()
+        End If
+        ' The sorter is attached only after loading, and files start out sorted on column 0.
+        lstFiles.ListViewItemSorter = lvwSubItemSorter
+        sortFiles(0)
+
+    End Sub
+    Private Sub conMain_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles conMain.SizeChanged
+        resizeControls()
+    End Sub
+
+    Private Sub conMain_SplitterMoved(ByVal sender As System.Object, ByVal e As System.Windows.Forms.SplitterEventArgs) Handles conMain.SplitterMoved
+        resizeControls()
+    End Sub
+    Sub resizeControls()
+        expFolders.Height = conMain.Panel1.Height - paddings.foldersH
+        expFolders.Width = conMain.Panel1.Width - paddings.foldersW
+        lstFiles.Height = conMain.Panel2.Height - paddings.filesH
+        lstFiles.Width = conMain.Panel2.Width - paddings.filesW
+    End Sub
+
+    Private Sub expFolders_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles expFolders.DragDrop
+        'Code taken from: http://www.codeproject.com/KB/dotnet/DragAndDropTopic1.aspx
+        Try
+            If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+                ' Transfer the filenames to a string array
+                Dim files As String()
+                files = DirectCast(e.Data.GetData(DataFormats.FileDrop), String())
+                Dim intI As Integer
+                For intI = 0 To files.Length - 1
+                    'read user response on evil duplicate overwriting
+                    If File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileName(files(intI))) Then
+                        Dim strResult As String = ""
+                        Me.Activate()
+                        strResult = showFileDialog("A file already exists with that name.  What would you like to call this new file instead?", "Are you sure you want to cancel moving the file?", expFolders.SelectedItem.Path, Path.GetFileName(files(intI)), files(intI), True, True, False)
+                        If strResult = "5" Then
+                            ' Numbering starts at 0 and takes the first free suffix. With scan.pdf
+                            ' and scan (0).pdf present, the file becomes scan (1).pdf.
+                            Dim dblCount As Integer = 0
+                            While File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(intI)) & " (" & dblCount & ")" & Path.GetExtension(files(intI)))
+                                dblCount = dblCount + 1
+                            End While
+                            strResult = expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(intI)) & " (" & dblCount & ")" & Path.GetExtension(files(intI))
+                        End If
+                        If strResult <> "2" Then
+                            File.Move(files(intI), strResult)
+                        End If
+                    Else
+                        File.Move(files(intI), expFolders.SelectedItem.Path & "\" & Path.GetFileName(files(intI)))
+                    End If
+                Next
+            End If
+        Catch
+            MsgBox("Error")
+        End Try
+    End Sub
+
+    Private Sub expFolders_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles expFolders.DragEnter
+        'Code taken from: http://www.codeproject.com/KB/dotnet/DragAndDropTopic1.aspx
+        Try
+            If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+                ' Any file drop is accepted. The drop handler moves the files rather than copying
+                ' them.
+                e.Effect = DragDropEffects.Copy
+            Else
+                e.Effect = DragDropEffects.None
+            End If
+        Catch
+            MsgBox("Error")
+        End Try
+    End Sub
+
+    'On Folder Selection...show files and subfolders from the selected folder
+    Private Sub expFolders_ExpTreeNodeSelected(ByVal SelPath As String, ByVal Item As ExpTreeLib.CShItem) Handles expFolders.ExpTreeNodeSelected
+        lstFiles.Items.Clear()
+        Me.Cursor = Cursors.WaitCursor
+        ' The form is disabled while the list is filled, so nothing can be clicked mid-load.
+        Me.Enabled = False
+        showFiles()
+        Me.Enabled = True
+        statModified.Text = ""
+        statCreated.Text = ""
+        statSize.Text = ""
+        If Directory.Exists(expFolders.SelectedItem.Path) Then
+            fsUpdates.Path = expFolders.SelectedItem.Path
+            ' The parent folder is watched with a filter equal to the selected folder's name, so
+            ' changes to the folder itself are seen.
+            fsSelectedFolder.Path = expFolders.SelectedItem.Path & "\.."
+            fsSelectedFolder.Filter = expFolders.SelectedItem.Path.Substring(expFolders.SelectedItem.Path.LastIndexOf("\"c) + 1)
+        End If
+    End Sub
+    Private Sub AddImages(ByVal strFileName As String)
+        'add images!
+        Dim imgIcon As Bitmap
+        ' The extension check ignores case. PDFs get a thumbnail, or an icon if thumbnails are
+        ' off. JPG, BMP and GIF files are loaded as their own image.
+        If Path.GetExtension(strFileName).ToLower = ".pdf" Then
+            imgIcon = getThumbnail(strFileName, options.cache.showThumbnails)
+        ElseIf Path.GetExtension(strFileName).ToLower = ".jpg" Then
+            imgIcon = Image.FromFile(strFileName)
+        ElseIf Path.GetExtension(strFileName).ToLower = ".bmp" Then
+            imgIcon = Image.FromFile(strFileName)
+        ElseIf Path.GetExtension(strFileName).ToLower = ".gif" Then
+            imgIcon = Image.FromFile(strFileName)
+        Else
+            imgIcon = Icon.ExtractAssociatedIcon(strFileName).ToBitmap
+        End If
+        ' When no image was produced, the file's associated shell icon is used instead.
+        If imgIcon Is Nothing Then
+            imgIcon = Icon.ExtractAssociatedIcon(strFileName).ToBitmap
+        End If
+        ' Images are keyed by full path, so two folders never share an entry.
+        imgFileIconsL.Images.Add(strFileName.ToString, imgIcon)
+
+    End Sub
+    Sub showFiles()
+        Dim strFiles As String()
+        Dim strTmpModified As String
+        Dim strTmpCreated As String
+        Dim strFolder As String = expFolders.SelectedItem.Path
+        If strFolder IsNot Nothing Then
+            If Directory.Exists(strFolder) Then
+                Dim strFile As String
+                Dim flv As ListViewItem
+                Dim intCount As Integer = 0
+                Try
+                    strFiles = Directory.GetFiles(strFolder)
+                    ' The image list is detached while items are added with image index -1. It is
+                    ' attached again afterwards, and keys are assigned in one pass.
+                    lstFiles.LargeImageList = Nothing
+                    For Each strFile In strFiles
+                        intCount = intCount + 1
+                        strTmpModified = File.GetLastWriteTime(strFile).ToString
+                        strTmpCreated = File.GetCreationTime(strFile).ToString
+                        'Adds a new item in the list view width the general icon
+                        flv = lstFiles.Items.Add(strFile.Substring(strFile.LastIndexOf("\"c) + 1), -1)
+                        flv.Name = flv.Text
+                        flv.Tag = strFile
+                        flv.SubItems.Add(strTmpModified).Name = "modified"
+                        flv.SubItems.Add(strTmpCreated).Name = "created"
+                        flv.SubItems.Add(New FileInfo(strFile).Length).Name = "size"
+
+                        ' Progress is a percentage of files handled, capped at 100. For 3 of 4
+                        ' files it is 75.
+                        If (intCount / strFiles.Length) * 100 > 100 Then statProgress.Value = 100 Else statProgress.Value = (intCount / strFiles.Length) * 100
+                        'add actual icon
+                        AddImages(strFile)
+
+                    Next
+                    lstFiles.LargeImageList = imgFileIconsL
+                    For Each flv In lstFiles.Items
+                        ' ImageKey is the full path kept in Tag, which is the key AddImages stores
+                        ' the image under.
+                        flv.ImageKey = flv.Tag
+                    Next
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
+
+            End If
+        End If
+        strFiles = Nothing
+        statProgress.Value = 0
+        lstFiles.Update()
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub lstFiles_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles lstFiles.AfterLabelEdit
+        ' e.Label is Nothing when the edit was cancelled, and the file is then left alone.
+        If e.Label IsNot Nothing Then
+            ' The item's text still holds the old name here, so it gives the source path. The new
+            ' path is then stored back in Tag.
+            File.Move(expFolders.SelectedItem.Path & "\" & lstFiles.SelectedItems(0).Text, expFolders.SelectedItem.Path & "\" & e.Label)
+            lstFiles.Items.Item(e.Item).Tag = expFolders.SelectedItem.Path & "\" & e.Label
+        End If
+    End Sub
+End Class

@@ -1,0 +1,545 @@
+Imports System.IO
+Imports ExpTreeLib
+Imports System.Runtime.InteropServices.ComTypes
+Imports System.Runtime.InteropServices
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    'list view item sorter
+
+#Region "Form Events handlers"
+    'tags: with the full path of the file
+
+#Region "Drag File to listview"
+    Private Sub lstFiles_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFiles.DragDrop
+        Dim filenames() As String
+        Try
+            If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+                Dim count As Integer
+                filenames = e.Data.GetData(DataFormats.FileDrop)
+                For count = 0 To filenames.Length - 1
+                    ' The target folder is always the folder selected in the tree.
+                    If File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileName(filenames(count))) Then
+                        Dim newFile As String = ""
+                        Me.Activate()
+                        newFile = showFileDialog("A file already exists with that name.  What would you like to call this new file instead?", "Are you sure you want to cancel moving the file?", expFolders.SelectedItem.Path, Path.GetFileName(filenames(count)), filenames(count), True, True)
+                        ' "5" is DialogResult.Ignore. Numbering starts at 0, so a clash on
+                        ' "scan.pdf" gives "scan (0).pdf", then "scan (1).pdf" if that also
+                        ' exists.
+                        If newFile = "5" Then
+                            Dim appendix As Integer = 0
+                            Do While (File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(filenames(count)) & " (" & appendix & ")" & Path.GetExtension(filenames(count))) = True)
+                                appendix += 1
+                            Loop
+                            newFile = expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(filenames(count)) & " (" & appendix & ")" & Path.GetExtension(filenames(count))
+                        End If
+                        ' "2" is DialogResult.Cancel, so the dropped file is left where it is.
+                        If newFile <> "2" Then
+                            File.Move(filenames(count), newFile)
+                        End If
+                    Else
+                        File.Move(filenames(count), expFolders.SelectedItem.Path & "\" & Path.GetFileName(filenames(count)))
+                    End If
+                Next
+            ElseIf e.Data.GetDataPresent("FileGroupDescriptor") Then
+                Dim files() As String
+                Dim fileIndex As Integer = -1
+                Dim strpos As Integer
+                Dim b, b2 As Byte
+
+                Try
+                    'FileGroupDescriptor contains the names of all dragged items (one item can also mean a list of files)
+                    Dim fgdStream As Stream = e.Data.GetData("FileGroupDescriptor")
+
+                    'the first 4 Bytes contain an integer that is the number of files contained in FGD
+                    'the next bytes contain the filenames that are delimited by several Chr(0)
+                    b = CByte(fgdStream.ReadByte)
+
+
+                    ' Reads exactly fgdStream.Length bytes in total, so ReadByte never returns -1,
+                    ' which CByte would reject with an OverflowException. The last byte read is
+                    ' never appended.
+                    For strpos = 0 To fgdStream.Length - 2
+                        'write into tmp variable
+                        If b2 = 0 AndAlso b > 0 Then
+                            If fileIndex = -1 Then
+                                ' The first resize makes two slots, and later resizes keep the
+                                ' upper bound at least equal to fileIndex after the increment.
+                                ReDim Preserve files(fileIndex + 2)
+                            Else
+                                ReDim Preserve files(fileIndex + 1)
+                            End If
+                            'something was written before (filename) and now there is a Null Char
+                            fileIndex += 1
+                            files(fileIndex) = Convert.ToChar(b)
+                        ElseIf b2 > 0 AndAlso b > 0 Then
+                            'concatenate the chars to a String
+                            files(fileIndex) &= Convert.ToChar(b)
+                        End If
+                        b2 = b
+                        b = CByte(fgdStream.ReadByte)
+                    Next
+                    'close the stream
+                    fgdStream.Close()
+
+                    Dim contentStream As MemoryStream
+                    Dim allBytes() As Byte
+                    contentStream = CType(e.Data.GetData("FileContents", True), MemoryStream)
+                    ReDim allBytes(CType(contentStream.Length, Integer))
+                    contentStream.Position = 0
+                    contentStream.Read(allBytes, 0, CType(contentStream.Length, Integer))
+
+                    ' ----- Filecontents is the directory of an Outlook folder
+                    'write all files into the memoryStream
+                    'but a files can be a directory
+                    '--> so the filendex is not equivalent to the index of the files
+
+                    For fileIndex = 1 To files.Length - 1
+                        'stream contains the content of one file of the drop
+
+                        Dim newFile As String = ""
+                        files(fileIndex) = Path.GetFileName(files(fileIndex))
+                        If File.Exists(expFolders.SelectedItem.Path & "\" & files(fileIndex)) Then
+                            Me.Activate()
+                            newFile = showFileDialog("A file already exists with that name.  What would you like to call this new file instead?", "Are you sure you want to cancel moving this file?", expFolders.SelectedItem.Path, Path.GetFileName(files(fileIndex)), "", True, True)
+                            If newFile = "5" Then
+                                Dim appendix As Integer = 0
+                                Do While (File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(fileIndex)) & " (" & appendix & ")" & Path.GetExtension(files(fileIndex))) = True)
+                                    appendix += 1
+                                Loop
+                                newFile = expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(fileIndex)) & " (" & appendix & ")" & Path.GetExtension(files(fileIndex))
+                            End If
+                        Else
+                            newFile = expFolders.SelectedItem.Path & "\" & files(fileIndex)
+                        End If
+                        If newFile <> "2" Then
+                            ' Requests file n through the COM interface, because the managed
+                            ' GetData has no way to pass an item index.
+                            contentStream = getDragDropOutlookFile(fileIndex - 1, e.Data)
+                            ' Bytes go straight to BaseStream, so no text encoding is applied.
+                            ' WriteTo copies the whole buffer whatever the stream's Position is.
+                            Dim fileWriter As New StreamWriter(newFile)
+                            contentStream.WriteTo(fileWriter.BaseStream)
+                            fileWriter.Flush()
+                            fileWriter.Close()
+                        End If
+                    Next
+                Catch ioe As Exception
+                    MsgBox("Error")
+                    'One of the files for some reason cannot be moved
+
+                End Try
+            End If
+        Catch
+            MsgBox("Error")
+        End Try
+    End Sub
+
+    Public Function getDragDropOutlookFile(ByVal Indx As Integer, ByVal dropData As System.Windows.Forms.IDataObject) As System.IO.MemoryStream
+        Dim dropObject As System.Runtime.InteropServices.ComTypes.IDataObject = dropData
+        Dim fmtetc As FORMATETC
+        Dim enumFmtetc As IEnumFORMATETC
+        Dim allBytes() As Byte
+        Dim outputStream As New MemoryStream()
+
+        ReDim allBytes(1024)
+
+        ' Fill the format Etc with the format we want
+        Dim contentsFormat As DataFormats.Format = DataFormats.GetFormat("FileContents")
+
+        enumFmtetc = dropObject.EnumFormatEtc(DATADIR.DATADIR_GET)
+        Dim numOfFormats As Integer = dropData.GetFormats().Length
+        Dim rgelt(numOfFormats) As FORMATETC
+        Dim pceltFetched(numOfFormats) As Integer
+        enumFmtetc.Next(numOfFormats, rgelt, pceltFetched)
+
+        ' Query IDataObject for all supported formats
+        ' find the index of our format in the format array
+        Dim formatIndex As Integer = Array.IndexOf(dropData.GetFormats(), contentsFormat.Name)
+
+        ' obviously if formatIndex == -1 then it wasn't found either at
+        ' the system level or as a CLR registered user defined type
+        fmtetc = rgelt(formatIndex)
+        ' lindex picks which dropped item's contents are returned.
+        fmtetc.lindex = Indx
+
+        Dim medium As STGMEDIUM
+        dropObject.GetData(fmtetc, medium)
+
+        ' Get the IStream from the returned medium, it's stored in the ptr member
+        Dim dataStream As System.Runtime.InteropServices.ComTypes.IStream = System.Runtime.InteropServices.Marshal.GetObjectForIUnknown(medium.unionmember)
+
+        ' Read out all the bytes into the memory stream
+        ' IStream.Read requires you pass in an address of where to put the number
+        ' of read bytes, so we need to allocate memory and in a try/finally 
+        ' block ensure we also free the memory
+        Dim bytesRead As ULong = 0
+        ' IStream.Read writes a 32-bit count of bytes read here. Eight bytes leaves room for it.
+        Dim ptr As IntPtr = Marshal.AllocHGlobal(8)
+
+        ' We want to make sure that 'read' was initialized to 0 as IStream.Read expects it to be
+        Marshal.StructureToPtr(bytesRead, ptr, True)
+
+        Try
+            Do
+                ' Reads at most 1024 bytes per call into a 1025-byte buffer. The loop ends when a
+                ' read returns 0 bytes.
+                dataStream.Read(allBytes, 1024, ptr)
+                bytesRead = Marshal.PtrToStructure(ptr, GetType(UInt32))
+                If bytesRead <> 0 Then
+                    outputStream.Write(allBytes, 0, CType(bytesRead, Integer))
+                End If
+            Loop While bytesRead <> 0
+        Finally
+            Marshal.FreeHGlobal(ptr)
+        End Try
+        ' Position is left at the end after the writes.
+        Return outputStream
+    End Function
+
+    Private Sub lstFiles_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFiles.DragEnter
+        Try
+            If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+                e.Effect = DragDropEffects.Copy
+                Exit Sub
+            ElseIf e.Data.GetDataPresent("FileGroupDescriptor") Then
+                e.Effect = DragDropEffects.Copy
+            Else
+                e.Effect = DragDropEffects.None
+            End If
+        Catch
+            MsgBox("Error")
+        End Try
+    End Sub
+#End Region
+
+    Private Sub lstFiles_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles lstFiles.ItemChecked
+        ' Counts checked items, not selected ones.
+        ListCheckedFilesMenuItem.Text = lstFiles.CheckedItems.Count & " Files Checked"
+    End Sub
+    Private Sub lstFiles_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lstFiles.ItemDrag
+        ' With no selection the upper bound is -1, which gives an empty array.
+        Dim dropPaths(lstFiles.SelectedItems.Count - 1) As String
+        For c = 0 To lstFiles.SelectedItems.Count - 1
+            dropPaths(c) = lstFiles.SelectedItems.Item(c).Tag
+        Next
+        Dim dragDropObject As New DataObject(DataFormats.FileDrop, dropPaths)
+        Me.DoDragDrop(dragDropObject, DragDropEffects.All)
+    End Sub
+    Private Sub lstFiles_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles lstFiles.ItemSelectionChanged
+        If lstFiles.SelectedItems.Count >= 1 Then
+            statModified.Text = "Modified: " & lstFiles.SelectedItems(0).SubItems("modified").Text
+            statCreated.Text = "Created: " & lstFiles.SelectedItems(0).SubItems("created").Text
+            ' The size text must convert to Integer, or this line throws.
+            Dim thing As Integer = lstFiles.SelectedItems(0).SubItems("size").Text
+            Dim stringing As String
+            If thing < 1000 Then
+                stringing = thing & "B"
+            ElseIf thing >= 1000 And thing < 1000000 Then
+                ' Divides by 1024 and rounds to two decimals. For example, 1500 gives 146.48,
+                ' which CInt turns into 146, shown as "1.46KB". Values from 1000 to 1023 show
+                ' below 1KB, such as "0.98KB".
+                stringing = (CInt(thing / (1024) * 100) / 100) & "KB"
+            Else
+                ' For example, 2,500,000 / 1,048,576 * 100 = 238.4, which becomes 238, shown as
+                ' "2.38MB".
+                stringing = (CInt(thing / (1024 * 1024) * 100) / 100) & "MB"
+            End If
+            statSize.Text = "Size: " & stringing
+            statName.Text = lstFiles.SelectedItems(0).Text
+        Else
+            statModified.Text = ""
+            statCreated.Text = ""
+            statSize.Text = ""
+            statName.Text = ""
+        End If
+    End Sub
+
+    Private Sub FilenameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilenameToolStripMenuItem.Click
+        'attach the list view item sorter to the listFiles 
+        lstFiles.ListViewItemSorter = lvwSubItemSorter
+        sortFiles(0)
+        ' Order is read after sortFiles has flipped or reset it, so the arrow shows the new
+        ' direction. Each click loads the image again from the startup folder.
+        If lvwSubItemSorter.Order = SortOrder.Ascending Then
+            FilenameToolStripMenuItem.Image = Image.FromFile(Application.StartupPath & "\down.png")
+            LastModifiedToolStripMenuItem.Image = Nothing
+        Else
+            FilenameToolStripMenuItem.Image = Image.FromFile(Application.StartupPath & "\up.png")
+            LastModifiedToolStripMenuItem.Image = Nothing
+        End If
+    End Sub
+
+    Private Sub LastModifiedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LastModifiedToolStripMenuItem.Click
+        'attach the list view item sorter to the listFiles 
+        lstFiles.ListViewItemSorter = lvwSubItemSorter
+        sortFiles(1)
+        If lvwSubItemSorter.Order = SortOrder.Ascending Then
+            LastModifiedToolStripMenuItem.Image = Image.FromFile(Application.StartupPath & "\down.png")
+            FilenameToolStripMenuItem.Image = Nothing
+        Else
+            LastModifiedToolStripMenuItem.Image = Image.FromFile(Application.StartupPath & "\up.png")
+            FilenameToolStripMenuItem.Image = Nothing
+        End If
+    End Sub
+
+    Public Sub sortFiles(ByVal subIndex As Integer)
+        ' Clicking the same column again flips the direction. A different column always starts
+        ' Ascending.
+        If subIndex = lvwSubItemSorter.SortColumn Then
+            'if we clicked the same column, flip the ascending boolean
+            If lvwSubItemSorter.Order = SortOrder.Ascending Then
+                lvwSubItemSorter.Order = SortOrder.Descending
+            Else
+                lvwSubItemSorter.Order = SortOrder.Ascending
+            End If
+        Else
+            'new column
+            lvwSubItemSorter.SortColumn = subIndex
+            lvwSubItemSorter.Order = SortOrder.Ascending
+        End If
+
+        'resort the items
+        lstFiles.Sort()
+
+    End Sub
+#End Region
+
+#Region "File system updates"
+    Private Sub fsUpdates_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles fsUpdates.Created
+        If Directory.Exists(e.FullPath) Then
+            ' Detached so that RefreshTree does not run expFolders_ExpTreeNodeSelected. It is
+            ' reattached right after.
+            RemoveHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
+            expFolders.RefreshTree(Nothing)
+            AddHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
+        Else
+            Dim modified As String = File.GetLastWriteTime(e.FullPath).ToString()
+            Dim created As String = File.GetCreationTime(e.FullPath).ToString()
+            Dim lstViewItem As ListViewItem
+            ' Called before Items.Add, which uses e.FullPath as the image key.
+            AddImages(e.FullPath)
+
+            lstViewItem = lstFiles.Items.Add(e.Name, e.FullPath)
+            ' Name and Text are kept equal, and Tag holds the full path that ItemDrag puts into
+            ' the FileDrop data.
+            lstViewItem.Name = lstViewItem.Text
+            lstViewItem.Tag = e.FullPath
+            ' These sub-item names are the keys read in lstFiles_ItemSelectionChanged. "size" is
+            ' stored as a byte count.
+            lstViewItem.SubItems.Add(modified).Name = "modified"
+            lstViewItem.SubItems.Add(created).Name = "created"
+            lstViewItem.SubItems.Add(New FileInfo(e.FullPath).Length).Name = "size"
+        End If
+    End Sub
+
+    Private Sub fsUpdates_Deleted(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles fsUpdates.Deleted
+        ' FindItemWithText matches the first item whose text begins with e.Name. No match is
+        ' treated as a folder change, and the tree is refreshed instead.
+        Dim lstViewItem As ListViewItem = lstFiles.FindItemWithText(e.Name)
+        If lstViewItem Is Nothing Then
+            RemoveHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
+            expFolders.RefreshTree(Nothing)
+            AddHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
+        Else
+            lstFiles.AutoArrange = True
+            lstViewItem.Remove()
+            lstFiles.AutoArrange = False
+        End If
+    End Sub
+
+    Private Sub fsUpdates_Renamed(ByVal sender As Object, ByVal e As System.IO.RenamedEventArgs) Handles fsUpdates.Renamed
+        Dim lstViewItem As ListViewItem = lstFiles.FindItemWithText(e.OldName)
+        If lstViewItem Is Nothing Then
+            RemoveHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
+            expFolders.RefreshTree(Nothing)
+            AddHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
+        Else
+            lstFiles.AutoArrange = True
+            lstViewItem.Tag = e.FullPath
+            ' SubItems(0) is the item's own text, so setting Text below leaves the display as
+            ' e.Name.
+            lstViewItem.SubItems(0).Text = e.FullPath
+            lstViewItem.Name = e.Name
+            lstViewItem.Text = e.Name
+            lstFiles.AutoArrange = False
+        End If
+    End Sub
+
+    Private Sub fsSelectedFolder_Deleted(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles fsSelectedFolder.Deleted
+        expFolders.RefreshTree(Nothing)
+    End Sub
+
+    Private Sub fsSelectedFolder_Renamed(ByVal sender As Object, ByVal e As System.IO.RenamedEventArgs) Handles fsSelectedFolder.Renamed
+        expFolders.RefreshTree(Nothing)
+    End Sub
+
+    Function isFileInUse(ByVal sFileName As String) As Integer
+        ' Macro to check whether a file is in use.  This macro 
+        ' checks whether the file can be opened in ReadWrite 
+        ' share-mode: if the file can be opended in this mode, then
+        ' the file is not in use. 
+
+        ' We are opening in Binary mode, so that the macro works for
+        ' all files, including those containing binary data.
+        On Error Resume Next
+
+        Dim iFileNum As Integer = FreeFile()
+        ' The file opens only if no other process holds it in a way that conflicts with ReadWrite
+        ' access and LockRead sharing.
+        FileOpen(iFileNum, sFileName, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.LockRead)
+        FileClose(iFileNum)
+
+        ' Any error counts as in use, including a missing file or denied access. True converts to
+        ' -1 for the Integer return.
+        Return (Err.Number > 0)
+    End Function
+#End Region
+
+#Region "File system watcher"
+    Private Sub fsScans_Created(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles fsScans.Created
+        Me.Activate()
+        Dim newFile As String = newScanFound(e.FullPath)
+        ' Shows the scansTo folder so that the moved scan can be found in the list and selected.
+        expFolders.ExpandANode(options.scansTo)
+        lstFiles.SelectedItems.Clear()
+        Dim lstViewItem As ListViewItem = lstFiles.FindItemWithText(Path.GetFileName(newFile))
+        If Not lstViewItem Is Nothing Then
+            lstViewItem.Selected = True
+            lstViewItem.EnsureVisible()
+        End If
+        Me.Focus()
+        lstFiles.Focus()
+    End Sub
+
+    Public Function newScanFound(ByVal file As String) As String
+        Dim appendix As Integer
+        Dim newFile As String = ""
+        ' isFileInUse returns -1 (True) while the file cannot be opened, so this waits until the
+        ' scan can be opened. DoEvents keeps the form responsive, and other events can run during
+        ' the wait.
+        Do While isFileInUse(file) <> 0
+            Application.DoEvents()
+        Loop
+        ' .xst files are never moved. They are deleted only when removeXST is set, and the
+        ' comparison ignores case.
+        If Path.GetExtension(file).ToLower() = ".xst" Then
+            If options.removeXST Then
+                IO.File.Delete(file)
+            End If
+            Return ""
+        Else
+            If options.filenamePrompt Then
+                ' Called before the dialog, which loads a thumbnail for this same path.
+                modCache.removeCacheFile(file)
+                newFile = showFileDialog("What would you like to name the new scan?", "Are you sure you want to cancel moving the new scan?", options.scansTo, Path.GetFileName(file), file, True, True)
+            End If
+            If newFile = "5" Then
+                ' "5" keeps the original name unless it clashes in scansTo. Only then does it use
+                ' the "name (n).ext" numbering.
+                If IO.File.Exists(options.scansTo & "\" & Path.GetFileName(file)) Then
+                    appendix = 0
+                    Do While IO.File.Exists(options.scansTo & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file))
+                        appendix += 1
+                    Loop
+                    newFile = options.scansTo & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file)
+                Else
+                    newFile = options.scansTo & "\" & Path.GetFileName(file)
+                End If
+            End If
+            If newFile <> "2" Then
+                IO.File.Move(file, newFile)
+                ' A minimized window is restored maximized and put back in the taskbar once a scan
+                ' has been moved.
+                If WindowState = FormWindowState.Minimized Then
+                    Me.Show()
+                    ShowInTaskbar = True
+                    WindowState = FormWindowState.Maximized
+                    lstFiles.Update()
+                End If
+            End If
+            Return newFile
+        End If
+    End Function
+#End Region
+
+#Region "System tray"
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
+        ' Set before closeProgram so the flag is already true while that call runs.
+        Me.seriouslyExit = True
+        closeProgram()
+    End Sub
+
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
+        Me.Show()
+        ShowInTaskbar = True
+        Me.WindowState = FormWindowState.Maximized
+        Me.lstFiles.Update()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the shared default instance of frmFileDialog, so every setting is written on each
+    ''' call, because values from the previous call stay on the form. On OK it returns path &amp;
+    ''' "\" &amp; name, which always has a backslash and so can never equal "2" or "5". Any other
+    ''' result comes back as the DialogResult's number: "2" is Cancel and "5" is Ignore, and callers
+    ''' test those strings.
+    ''' </summary>
+    Public Function showFileDialog(ByVal prompt As String, ByVal cancelWarning As String, ByVal path As String, ByVal file As String, Optional ByVal thumbnail As String = "", Optional ByVal validateFile As Boolean = False, Optional ByVal usePathToValidate As Boolean = False, Optional ByVal justConfirm As Boolean = False) As String
+        My.Forms.frmFileDialog.lblFileDialogPrompt.Text = prompt
+        My.Forms.frmFileDialog.lblFileDialogPath.Text = path
+        My.Forms.frmFileDialog.txtFileDialogFile.Text = file
+        Dim result As DialogResult
+        If thumbnail = "" Then
+            My.Forms.frmFileDialog.Size = New Size(322, 184)
+        Else
+            My.Forms.frmFileDialog.Size = New Size(464, 184)
+            My.Forms.frmFileDialog.picFileDialogThumbnail.Image = modCache.getThumbnail(thumbnail, True)
+            My.Forms.frmFileDialog.lblFileDialogPath.SendToBack()
+            My.Forms.frmFileDialog.picFileDialogThumbnail.BringToFront()
+        End If
+        My.Forms.frmFileDialog.validateFilename = validateFile
+        My.Forms.frmFileDialog.usePath = usePathToValidate
+        My.Forms.frmFileDialog.cancelWarning = cancelWarning
+        If justConfirm Then
+            My.Forms.frmFileDialog.txtFileDialogFile.Visible = False
+            My.Forms.frmFileDialog.chkFileDialogKeepExtention.Visible = False
+            My.Forms.frmFileDialog.btnFileDialogAutomatic.Visible = False
+        Else
+            My.Forms.frmFileDialog.txtFileDialogFile.Visible = True
+            My.Forms.frmFileDialog.chkFileDialogKeepExtention.Visible = True
+            My.Forms.frmFileDialog.btnFileDialogAutomatic.Visible = True
+        End If
+        ' Runs after the justConfirm block, so this visibility for btnFileDialogAutomatic
+        ' overrides the value set there.
+        If cancelWarning = "" Then
+            My.Forms.frmFileDialog.btnFileDialogAutomatic.Visible = False
+        Else
+            My.Forms.frmFileDialog.btnFileDialogAutomatic.Visible = True
+        End If
+        result = My.Forms.frmFileDialog.ShowDialog()
+        If result = DialogResult.OK Then
+            Return path & "\" & My.Forms.frmFileDialog.txtFileDialogFile.Text
+        Else
+            Return CStr(result)
+        End If
+    End Function
+
+    Private Sub systray_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles systray.MouseDoubleClick
+        Me.Show()
+        ShowInTaskbar = True
+        Me.WindowState = FormWindowState.Maximized
+        Me.lstFiles.Update()
+    End Sub
+
+#End Region
+
+#Region "Form listview context menu selections"
+    Private Sub filesRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filesRename.Click
+
+        ' Item(0) throws when nothing is selected.
+        lstFiles.SelectedItems.Item(0).BeginEdit()
+
+    End Sub
+#End Region
+End Class
