@@ -86,6 +86,45 @@ Partial Public Class frmMain
         End If
     End Sub
     ''' <summary>
+    ''' Runs the linked program whose index is the button's Tag once for each checked file, or each
+    ''' selected file when none is checked, whose extension is in the program's list. The quoted
+    ''' path replaces %1 in the command, or is appended where the command has no %1.
+    ''' </summary>
+    Private Sub toolbarClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim program As ProgramsType = options.programs(sender.Tag)
+        Dim files As IList = lstFiles.CheckedItems
+        If files.Count = 0 Then files = lstFiles.SelectedItems
+        Dim exts As String = ""
+        If program.exts IsNot Nothing Then exts = "," & Join(program.exts, ",").Replace(" ", "").Replace(".", "").ToLower & ","
+        Dim strCmd, strExe, strArgs As String
+        Dim intRun As Integer = 0
+        For Each flv As ListViewItem In files
+            If exts.Replace(",", "") = "" OrElse exts.Contains("," & Path.GetExtension(flv.Tag).TrimStart("."c).ToLower & ",") Then
+                If program.cmd.Contains("%1") Then
+                    strCmd = program.cmd.Replace("%1", Chr(34) & flv.Tag & Chr(34))
+                Else
+                    strCmd = program.cmd & " " & Chr(34) & flv.Tag & Chr(34)
+                End If
+                ' As for the button's icon, a quoted command's program is the text between the
+                ' first two quotes, and an unquoted one's is the text before the first space.
+                If strCmd.Chars(0) = Chr(34) Then
+                    strExe = strCmd.Substring(1, strCmd.IndexOf(Chr(34), 1) - 1)
+                    strArgs = strCmd.Substring(strCmd.IndexOf(Chr(34), 1) + 1)
+                Else
+                    strExe = Split(strCmd, " ")(0)
+                    strArgs = strCmd.Substring(strExe.Length)
+                End If
+                Dim info As New ProcessStartInfo(strExe, strArgs.Trim())
+                info.UseShellExecute = False
+                Process.Start(info)
+                intRun += 1
+            End If
+        Next
+        If intRun = 0 Then
+            MsgBox("None of the checked or selected files can be opened with " & program.desc & ".", MsgBoxStyle.Exclamation, "Linked Program")
+        End If
+    End Sub
+    ''' <summary>
     ''' Closing the window is cancelled unless Exit was chosen from the menu. closeProgram then
     ''' hides the form to the tray.
     ''' </summary>
@@ -183,6 +222,9 @@ Partial Public Class frmMain
         ' The sorter is attached only after loading, and files start out sorted on column 0.
         lstFiles.ListViewItemSorter = lvwSubItemSorter
         sortFiles(0)
+        ' Without a window manager the maximize above may not resize the window, so the panels'
+        ' controls are fitted to the sizes they have now.
+        resizeControls()
 
     End Sub
     Private Sub conMain_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles conMain.SizeChanged

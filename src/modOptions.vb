@@ -136,6 +136,7 @@ Public Module modOptions
 
         frmMain.options.misc.autoEditPDFs = True
         frmMain.options.misc.showSysTrayWarning = True
+        frmMain.options.programs = New ProgramsType() {}
 
         If IO.File.Exists(Application.StartupPath & "\options.xml") Then
             document.Load(Application.StartupPath & "\options.xml")
