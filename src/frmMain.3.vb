@@ -138,6 +138,10 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Under Mono, Me.Show() below raises Load again before this call has returned.
+        Static loading As Boolean
+        If loading Then Exit Sub
+        loading = True
         'Disable AutoArrange on the listview
         lstFiles.AutoArrange = False
 

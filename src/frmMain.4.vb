@@ -415,7 +415,8 @@ Partial Public Class frmMain
 
     Public Function newScanFound(ByVal file As String) As String
         Dim appendix As Integer
-        Dim newFile As String = ""
+        ' Without the filename prompt the scan keeps its name, numbered as on Automatic.
+        Dim newFile As String = "5"
         ' isFileInUse returns -1 (True) while the file cannot be opened, so this waits until the
         ' scan can be opened. DoEvents keeps the form responsive, and other events can run during
         ' the wait.

@@ -1,0 +1,68 @@
+Public Class MainWindowTests
+    Inherits ProgramTest
+
+    <Test>
+    Public Sub LoadsTheOptionsSelectsTheDocumentsFolderAndListsItsFiles()
+        MakeFile("a.txt")
+        MakeFile("b.txt")
+        StartProgram()
+        Assert.That(Main.expFolders.SelectedItem.Path, [Is].EqualTo(docs))
+        Assert.That(Main.lstFiles.Items.Cast(Of ListViewItem).Select(Function(flv) CStr(flv.Tag)),
+                    [Is].EquivalentTo({Path.Combine(docs, "a.txt"), Path.Combine(docs, "b.txt")}))
+    End Sub
+
+    <Test>
+    Public Sub FirstStartWithoutOptionsLoads()
+        File.Delete(OptionsFile)
+        Main.Show()
+        Pump()
+        Assert.That(Main.Visible)
+        Assert.That(Main.options.programs, [Is].Empty)
+        Assert.That(Main.toolbar.Items.Count, [Is].EqualTo(3))
+    End Sub
+
+    <Test>
+    Public Sub SortsByNameAndByDateBothWays()
+        File.SetLastWriteTime(MakeFile("B.txt"), #1/1/2020#)
+        File.SetLastWriteTime(MakeFile("a.txt"), #1/1/2021#)
+        File.SetLastWriteTime(MakeFile("c.txt"), #1/1/2019#)
+        StartProgram()
+        Dim names = Function() Main.lstFiles.Items.Cast(Of ListViewItem).Select(Function(flv) Path.GetFileName(flv.Tag)).ToArray()
+        Assert.That(names(), [Is].EqualTo({"a.txt", "B.txt", "c.txt"}))
+        Main.sortFiles(0)
+        Assert.That(names(), [Is].EqualTo({"c.txt", "B.txt", "a.txt"}))
+        Main.sortFiles(1)
+        Assert.That(names(), [Is].EqualTo({"c.txt", "B.txt", "a.txt"}))
+        Main.sortFiles(1)
+        Assert.That(names(), [Is].EqualTo({"a.txt", "B.txt", "c.txt"}))
+    End Sub
+
+    <Test>
+    Public Sub ALinkedProgramRunsOnTheCheckedFilesItsExtensionsAccept()
+        Dim script As String = Path.Combine(root, "record.sh")
+        Dim calls As String = Path.Combine(root, "calls.txt")
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$@"" >> """ & calls & """" & vbLf)
+        Process.Start("chmod", "+x " & script).WaitForExit()
+        Dim pdf As String = MakeFile("a b.pdf")
+        MakeFile("c.txt")
+        StartProgram("<LinkedPrograms><count>1</count><description0>Record</description0><command0>""" & script & """ %1 --done</command0>" &
+                     "<extentions0>PDF</extentions0><icon0></icon0><iconImage0>False</iconImage0></LinkedPrograms>")
+        Assert.That(Main.toolbar.Items.Count, [Is].EqualTo(4))
+        Item("a b.pdf").Checked = True
+        Item("c.txt").Checked = True
+        Main.toolbar.Items(3).PerformClick()
+        For i As Integer = 1 To 50
+            If File.Exists(calls) Then Exit For
+            Pump(100)
+        Next
+        Pump()
+        Assert.That(File.ReadAllLines(calls), [Is].EqualTo({pdf & " --done"}))
+
+        Item("a b.pdf").Checked = False
+        Answer("OK")
+        Main.toolbar.Items(3).PerformClick()
+        Assert.That(answered, [Is].EqualTo({"Linked Program"}))
+        Pump()
+        Assert.That(File.ReadAllLines(calls).Length, [Is].EqualTo(1))
+    End Sub
+End Class
