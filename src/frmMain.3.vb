@@ -311,8 +311,8 @@ Partial Public Class frmMain
             fsUpdates.Path = expFolders.SelectedItem.Path
             ' The parent folder is watched with a filter equal to the selected folder's name, so
             ' changes to the folder itself are seen.
-            fsSelectedFolder.Path = expFolders.SelectedItem.Path & "\.."
-            fsSelectedFolder.Filter = expFolders.SelectedItem.Path.Substring(expFolders.SelectedItem.Path.LastIndexOf("\"c) + 1)
+            fsSelectedFolder.Path = Path.Combine(expFolders.SelectedItem.Path, "..")
+            fsSelectedFolder.Filter = Path.GetFileName(expFolders.SelectedItem.Path)
         End If
     End Sub
     Private Sub AddImages(ByVal strFileName As String)
@@ -359,7 +359,7 @@ Partial Public Class frmMain
                         strTmpModified = File.GetLastWriteTime(strFile).ToString
                         strTmpCreated = File.GetCreationTime(strFile).ToString
                         'Adds a new item in the list view width the general icon
-                        flv = lstFiles.Items.Add(strFile.Substring(strFile.LastIndexOf("\"c) + 1), -1)
+                        flv = lstFiles.Items.Add(Path.GetFileName(strFile), -1)
                         flv.Name = flv.Text
                         flv.Tag = strFile
                         flv.SubItems.Add(strTmpModified).Name = "modified"

@@ -263,10 +263,10 @@ Partial Public Class frmMain
         ' Order is read after sortFiles has flipped or reset it, so the arrow shows the new
         ' direction. Each click loads the image again from the startup folder.
         If lvwSubItemSorter.Order = SortOrder.Ascending Then
-            FilenameToolStripMenuItem.Image = Image.FromFile(Application.StartupPath & "\down.png")
+            FilenameToolStripMenuItem.Image = Image.FromFile(Path.Combine(Application.StartupPath, "down.png"))
             LastModifiedToolStripMenuItem.Image = Nothing
         Else
-            FilenameToolStripMenuItem.Image = Image.FromFile(Application.StartupPath & "\up.png")
+            FilenameToolStripMenuItem.Image = Image.FromFile(Path.Combine(Application.StartupPath, "up.png"))
             LastModifiedToolStripMenuItem.Image = Nothing
         End If
     End Sub
@@ -276,10 +276,10 @@ Partial Public Class frmMain
         lstFiles.ListViewItemSorter = lvwSubItemSorter
         sortFiles(1)
         If lvwSubItemSorter.Order = SortOrder.Ascending Then
-            LastModifiedToolStripMenuItem.Image = Image.FromFile(Application.StartupPath & "\down.png")
+            LastModifiedToolStripMenuItem.Image = Image.FromFile(Path.Combine(Application.StartupPath, "down.png"))
             FilenameToolStripMenuItem.Image = Nothing
         Else
-            LastModifiedToolStripMenuItem.Image = Image.FromFile(Application.StartupPath & "\up.png")
+            LastModifiedToolStripMenuItem.Image = Image.FromFile(Path.Combine(Application.StartupPath, "up.png"))
             FilenameToolStripMenuItem.Image = Nothing
         End If
     End Sub

@@ -11,7 +11,7 @@ Module modCache
         cacheFile = cacheFile.Replace(":", "")
         cacheFile &= ".*"
         cacheFile &= ".gif"
-        cacheFile = frmMain.options.cache.location & "\" & cacheFile
+        cacheFile = frmMain.options.cache.location & IO.Path.DirectorySeparatorChar & cacheFile
         If IO.Directory.Exists(IO.Path.GetDirectoryName(cacheFile)) Then
             Dim files() As String = IO.Directory.GetFiles(IO.Path.GetDirectoryName(cacheFile), IO.Path.GetFileName(cacheFile))
             For Each path In files
@@ -37,10 +37,10 @@ Module modCache
         cacheFile = cacheFile.Replace(":", "")
         ' This wildcard covers every size stamp and is used to clear old entries before a new one
         ' is written.
-        realFile = frmMain.options.cache.location & "\" & cacheFile & ".*.gif"
+        realFile = frmMain.options.cache.location & IO.Path.DirectorySeparatorChar & cacheFile & ".*.gif"
         cacheFile &= "." & New IO.FileInfo(file).Length
         cacheFile &= ".gif"
-        cacheFile = frmMain.options.cache.location & "\" & cacheFile
+        cacheFile = frmMain.options.cache.location & IO.Path.DirectorySeparatorChar & cacheFile
         If IO.File.Exists(cacheFile) Then
             ' A refresh of 0 or less means entries never expire. DateDiff counts calendar-day
             ' boundaries, not 24-hour spans.
@@ -97,7 +97,7 @@ Module modCache
             cacheFile = cacheFile.Replace(":", "")
             cacheFile &= "." & New IO.FileInfo(file).Length
             cacheFile &= ".gif"
-            cacheFile = frmMain.options.cache.location & "\" & cacheFile
+            cacheFile = frmMain.options.cache.location & IO.Path.DirectorySeparatorChar & cacheFile
         End If
         ' The cache mirrors the source folder tree, so the target subfolder may not exist yet.
         If IO.Directory.Exists(IO.Path.GetDirectoryName(cacheFile)) = False Then

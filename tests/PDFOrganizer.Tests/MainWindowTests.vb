@@ -22,22 +22,6 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
-    Public Sub SortsByNameAndByDateBothWays()
-        File.SetLastWriteTime(MakeFile("B.txt"), #1/1/2020#)
-        File.SetLastWriteTime(MakeFile("a.txt"), #1/1/2021#)
-        File.SetLastWriteTime(MakeFile("c.txt"), #1/1/2019#)
-        StartProgram()
-        Dim names = Function() Main.lstFiles.Items.Cast(Of ListViewItem).Select(Function(flv) Path.GetFileName(flv.Tag)).ToArray()
-        Assert.That(names(), [Is].EqualTo({"a.txt", "B.txt", "c.txt"}))
-        Main.sortFiles(0)
-        Assert.That(names(), [Is].EqualTo({"c.txt", "B.txt", "a.txt"}))
-        Main.sortFiles(1)
-        Assert.That(names(), [Is].EqualTo({"c.txt", "B.txt", "a.txt"}))
-        Main.sortFiles(1)
-        Assert.That(names(), [Is].EqualTo({"a.txt", "B.txt", "c.txt"}))
-    End Sub
-
-    <Test>
     Public Sub ALinkedProgramRunsOnTheCheckedFilesItsExtensionsAccept()
         Dim script As String = Path.Combine(root, "record.sh")
         Dim calls As String = Path.Combine(root, "calls.txt")

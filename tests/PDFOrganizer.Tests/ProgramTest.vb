@@ -16,12 +16,18 @@ Public MustInherit Class ProgramTest
         Directory.CreateDirectory(scans)
         Directory.CreateDirectory(docs)
         answered.Clear()
+        ' The program reads its files from beside the exe, here the test host's folder.
+        For Each art As String In {"down.png", "up.png"}
+            File.Copy(art, Path.Combine(Application.StartupPath, art), True)
+        Next
     End Sub
 
     <TearDown>
     Public Sub CloseProgram()
         PDF_Organizer.My.MyProject.Forms.frmMain = Nothing
-        File.Delete(OptionsFile)
+        For Each placed As String In {"options.xml", "down.png", "up.png"}
+            File.Delete(Path.Combine(Application.StartupPath, placed))
+        Next
         Directory.Delete(root, True)
     End Sub
 

@@ -1,0 +1,80 @@
+Imports System.Reflection
+
+Public Class FolderListTests
+    Inherits ProgramTest
+
+    Private Function Names() As String()
+        Return Main.lstFiles.Items.Cast(Of ListViewItem).Select(Function(flv) flv.Text).ToArray()
+    End Function
+
+    <Test>
+    Public Sub ChoosingAFolderListsItsFilesByName()
+        Dim folder As String = Path.Combine(docs, "sub")
+        Directory.CreateDirectory(folder)
+        MakeFile("x.txt", folder)
+        StartProgram()
+        Main.expFolders.ExpandANode(folder)
+        Assert.That(Names(), [Is].EqualTo({"x.txt"}))
+        Assert.That(Main.fsSelectedFolder.Filter, [Is].EqualTo("sub"))
+    End Sub
+
+    <Test>
+    Public Sub RenamingByLabelEditMovesTheFile()
+        MakeFile("a.txt")
+        StartProgram()
+        Item("a.txt").Selected = True
+        GetType(ListView).GetMethod("OnAfterLabelEdit", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(Main.lstFiles, {New LabelEditEventArgs(Item("a.txt").Index, "b.txt")})
+        Pump()
+        Assert.That(Directory.GetFiles(docs), [Is].EqualTo({Path.Combine(docs, "b.txt")}))
+        Assert.That(Names(), [Is].EqualTo({"b.txt"}))
+        Assert.That(Main.lstFiles.Items(0).Tag, [Is].EqualTo(Path.Combine(docs, "b.txt")))
+    End Sub
+
+    ''' <summary>Puts a red thumbnail where getThumbnail looks for the PDF's.</summary>
+    Private Function CacheRedThumbnail(ByVal pdf As String) As String
+        Dim cacheFile As String = cache & "/" & pdf.Replace(":", "") & "." & New FileInfo(pdf).Length & ".gif"
+        Directory.CreateDirectory(Path.GetDirectoryName(cacheFile))
+        Using red As New Bitmap(94, 128)
+            Graphics.FromImage(red).Clear(Color.Red)
+            red.Save(cacheFile, Imaging.ImageFormat.Gif)
+        End Using
+        Return cacheFile
+    End Function
+
+    Private Function ShowsRed(ByVal pdf As String) As Boolean
+        Dim pixel As Color = New Bitmap(Main.imgFileIconsL.Images(pdf)).GetPixel(64, 64)
+        Return pixel.R > 200 AndAlso pixel.G < 50 AndAlso pixel.B < 50
+    End Function
+
+    <Test>
+    Public Sub TheListShowsACachedThumbnailAndDropsAStaleOne()
+        Dim fresh As String = MakeFile("fresh.pdf")
+        Dim stale As String = MakeFile("stale.pdf")
+        CacheRedThumbnail(fresh)
+        Dim staleFile As String = CacheRedThumbnail(stale)
+        File.SetLastWriteTime(staleFile, Now.AddDays(-30))
+        StartProgram()
+        Assert.That(ShowsRed(fresh))
+        Assert.That(ShowsRed(stale), [Is].False)
+        Assert.That(File.Exists(staleFile), [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub EachSortItemSortsTheListAndShowsItsArrow()
+        File.SetLastWriteTime(MakeFile("B.txt"), #1/1/2020#)
+        File.SetLastWriteTime(MakeFile("a.txt"), #1/1/2021#)
+        File.SetLastWriteTime(MakeFile("c.txt"), #1/1/2019#)
+        StartProgram()
+        Assert.That(Names(), [Is].EqualTo({"a.txt", "B.txt", "c.txt"}))
+        Main.FilenameToolStripMenuItem.PerformClick()
+        Assert.That(Names(), [Is].EqualTo({"c.txt", "B.txt", "a.txt"}))
+        Assert.That(Main.FilenameToolStripMenuItem.Image, [Is].Not.Null)
+        Main.LastModifiedToolStripMenuItem.PerformClick()
+        Assert.That(Names(), [Is].EqualTo({"c.txt", "B.txt", "a.txt"}))
+        Assert.That(Main.LastModifiedToolStripMenuItem.Image, [Is].Not.Null)
+        Assert.That(Main.FilenameToolStripMenuItem.Image, [Is].Null)
+        Main.LastModifiedToolStripMenuItem.PerformClick()
+        Assert.That(Names(), [Is].EqualTo({"a.txt", "B.txt", "c.txt"}))
+    End Sub
+End Class
