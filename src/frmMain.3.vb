@@ -394,10 +394,14 @@ Partial Public Class frmMain
     Private Sub lstFiles_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles lstFiles.AfterLabelEdit
         ' e.Label is Nothing when the edit was cancelled, and the file is then left alone.
         If e.Label IsNot Nothing Then
+            ' Under Mono, Enter in the edit box leaves a line break at the end of the label.
+            Dim strLabel As String = e.Label.TrimEnd(ControlChars.Cr, ControlChars.Lf)
             ' The item's text still holds the old name here, so it gives the source path. The new
             ' path is then stored back in Tag.
-            File.Move(expFolders.SelectedItem.Path & "\" & lstFiles.SelectedItems(0).Text, expFolders.SelectedItem.Path & "\" & e.Label)
-            lstFiles.Items.Item(e.Item).Tag = expFolders.SelectedItem.Path & "\" & e.Label
+            File.Move(expFolders.SelectedItem.Path & "\" & lstFiles.SelectedItems(0).Text, expFolders.SelectedItem.Path & "\" & strLabel)
+            lstFiles.Items.Item(e.Item).Tag = expFolders.SelectedItem.Path & "\" & strLabel
+            ' The folder watcher's events update the list, and they find the item by its old name.
+            e.CancelEdit = True
         End If
     End Sub
 End Class

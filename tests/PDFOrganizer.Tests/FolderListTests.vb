@@ -23,8 +23,10 @@ Public Class FolderListTests
         MakeFile("a.txt")
         StartProgram()
         Item("a.txt").Selected = True
-        GetType(ListView).GetMethod("OnAfterLabelEdit", BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(Main.lstFiles, {New LabelEditEventArgs(Item("a.txt").Index, "b.txt")})
+        ' As the list's edit box does under Mono, where Enter leaves a line break in the label.
+        Dim edit As New LabelEditEventArgs(Item("a.txt").Index, "b.txt" & vbLf)
+        GetType(ListView).GetMethod("OnAfterLabelEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.lstFiles, {edit})
+        If Not edit.CancelEdit Then Item("a.txt").Text = edit.Label
         Pump()
         Assert.That(Directory.GetFiles(docs), [Is].EqualTo({Path.Combine(docs, "b.txt")}))
         Assert.That(Names(), [Is].EqualTo({"b.txt"}))

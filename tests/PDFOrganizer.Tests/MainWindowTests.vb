@@ -22,6 +22,16 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
+    Public Sub ClosingTheWindowWarnsAndHidesToTheTray()
+        StartProgram()
+        Answer("OK")
+        Main.Close()
+        Assert.That(answered, [Is].EqualTo({"PDF Organizer"}))
+        Assert.That(Main.Visible, [Is].False)
+        Assert.That(File.ReadAllText(OptionsFile), [Is].Not.Contains("PDF Organizer v1.0"))
+    End Sub
+
+    <Test>
     Public Sub ALinkedProgramRunsOnTheCheckedFilesItsExtensionsAccept()
         Dim script As String = Path.Combine(root, "record.sh")
         Dim calls As String = Path.Combine(root, "calls.txt")
