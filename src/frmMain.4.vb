@@ -535,6 +535,144 @@ Partial Public Class frmMain
 
 #End Region
 
+#Region "Splitting and merging"
+    ''' <summary>
+    ''' Opens a PDF through Acrobat's automation object, which the caller closes.
+    ''' </summary>
+    Function openPDF(ByVal file As String) As Object
+        Dim pdf As Object = CreateObject("AcroExch.PDDoc")
+        If pdf.Open(file) = 0 Then Throw New FileNotFoundException("The file '" & file & "' could not be opened as a PDF.")
+        Return pdf
+    End Function
+
+    ''' <summary>
+    ''' Writes pageCount pages of the opened PDF, from firstPage (counted from 0) on, to a new PDF
+    ''' beside the file, named "name (n).pdf" with the first free n.
+    ''' </summary>
+    Sub savePDFPart(ByVal source As Object, ByVal file As String, ByVal firstPage As Integer, ByVal pageCount As Integer)
+        Dim part As Object = CreateObject("AcroExch.PDDoc")
+        Dim appendix As Integer = 0
+        Do While (IO.File.Exists(Path.GetDirectoryName(file) & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file)) = True)
+            appendix += 1
+        Loop
+        part.Create()
+        part.InsertPages(-1, source, firstPage, pageCount, 0)
+        part.Save(1, Path.GetDirectoryName(file) & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file))
+        part.Close()
+    End Sub
+
+    Private Sub SplitDocumentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SplitDocumentToolStripMenuItem.Click, SplitDocumentToolStripMenuItem1.Click, SplitDocumentToolStripMenuItem2.Click
+        Try
+            For Each flv As ListViewItem In lstFiles.SelectedItems
+                If Path.GetExtension(flv.Tag).ToLower = ".pdf" Then
+                    Dim pdf As Object = openPDF(flv.Tag)
+                    Dim pageCount As Integer = pdf.GetNumPages
+                    If pageCount = 1 Then
+                        MsgBox("'" & flv.Text & "' has only one page.", MsgBoxStyle.Exclamation, "Split Document")
+                    Else
+                        For intI As Integer = 0 To pageCount - 1
+                            savePDFPart(pdf, flv.Tag, intI, 1)
+                        Next
+                    End If
+                    pdf.Close()
+                End If
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub ManuallySplitDocumentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManuallySplitDocumentToolStripMenuItem.Click, ManuallySplitDocumentToolStripMenuItem1.Click, ManuallySplitToolStripMenuItem.Click
+        If lstFiles.SelectedItems.Count = 0 OrElse Path.GetExtension(lstFiles.SelectedItems(0).Tag).ToLower <> ".pdf" Then Exit Sub
+        Dim file As String = lstFiles.SelectedItems(0).Tag
+        Dim strPages As String = InputBox("At which pages do the new documents start?  For example, 3,5 makes documents of pages 1-2, 3-4 and 5 to the end.", "Manually Split Document")
+        If strPages.Trim = "" Then Exit Sub
+        Try
+            Dim pdf As Object = openPDF(file)
+            Dim pageCount As Integer = pdf.GetNumPages
+            ' Each document runs from its first page to the page before the next one's.
+            Dim starts As New List(Of Integer)
+            starts.Add(1)
+            For Each strPage As String In Split(strPages, ",")
+                If Not IsNumeric(strPage) OrElse CInt(strPage) < 2 OrElse CInt(strPage) > pageCount Then
+                    pdf.Close()
+                    MsgBox("'" & strPage.Trim & "' is not a page from 2 to " & pageCount & ".", MsgBoxStyle.Exclamation, "Manually Split Document")
+                    Exit Sub
+                End If
+                If Not starts.Contains(CInt(strPage)) Then starts.Add(CInt(strPage))
+            Next
+            starts.Sort()
+            starts.Add(pageCount + 1)
+            For intI As Integer = 0 To starts.Count - 2
+                savePDFPart(pdf, file, starts(intI) - 1, starts(intI + 1) - starts(intI))
+            Next
+            pdf.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub RemoveFirstPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveFirstPageToolStripMenuItem.Click, RemoveFirstPageToolStripMenuItem1.Click, RemoveFirstPageToolStripMenuItem2.Click
+        removePage(True)
+    End Sub
+
+    Private Sub RemoveLastPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveLastPageToolStripMenuItem.Click, RemoveLastPageToolStripMenuItem1.Click, RemoveLastPageToolStripMenuItem2.Click
+        removePage(False)
+    End Sub
+
+    ''' <summary>
+    ''' Removes the first or the last page of each selected PDF and saves it over the file.
+    ''' </summary>
+    Sub removePage(ByVal firstPage As Boolean)
+        Try
+            For Each flv As ListViewItem In lstFiles.SelectedItems
+                If Path.GetExtension(flv.Tag).ToLower = ".pdf" Then
+                    Dim pdf As Object = openPDF(flv.Tag)
+                    Dim pageCount As Integer = pdf.GetNumPages
+                    If pageCount = 1 Then
+                        MsgBox("'" & flv.Text & "' has only one page.", MsgBoxStyle.Exclamation, "Remove Page")
+                    ElseIf firstPage Then
+                        pdf.DeletePages(0, 0)
+                        pdf.Save(1, flv.Tag)
+                    Else
+                        pdf.DeletePages(pageCount - 1, pageCount - 1)
+                        pdf.Save(1, flv.Tag)
+                    End If
+                    pdf.Close()
+                End If
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub MergeDocumentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MergeDocumentsToolStripMenuItem.Click, MergeDocumentsToolStripMenuItem1.Click, MergingToolStripMenuItem.Click
+        Dim files As New List(Of String)
+        For Each flv As ListViewItem In lstFiles.CheckedItems
+            If Path.GetExtension(flv.Tag).ToLower = ".pdf" Then files.Add(flv.Tag)
+        Next
+        If files.Count < 2 Then
+            MsgBox("Check at least two PDFs to merge.", MsgBoxStyle.Exclamation, "Merge Documents")
+            Exit Sub
+        End If
+        Dim newFile As String = showFileDialog("What would you like to call the merged document?", "", expFolders.SelectedItem.Path, "Merged.pdf", "", True, True)
+        If newFile = "2" Then Exit Sub
+        Try
+            Dim merged As Object = CreateObject("AcroExch.PDDoc")
+            merged.Create()
+            For Each file As String In files
+                Dim pdf As Object = openPDF(file)
+                merged.InsertPages(merged.GetNumPages - 1, pdf, 0, pdf.GetNumPages, 0)
+                pdf.Close()
+            Next
+            merged.Save(1, newFile)
+            merged.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+#End Region
+
 #Region "Form listview context menu selections"
     Private Sub filesRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filesRename.Click
 
