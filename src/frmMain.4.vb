@@ -535,6 +535,55 @@ Partial Public Class frmMain
 
 #End Region
 
+#Region "Checking and selecting"
+    Sub checkFiles(ByVal files As IEnumerable, ByVal check As Boolean)
+        For Each flv As ListViewItem In files
+            flv.Checked = check
+        Next
+    End Sub
+
+    Private Sub CheckAllFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckAllFilesToolStripMenuItem.Click, CheckAllFilesToolStripMenuItem1.Click
+        checkFiles(lstFiles.Items, True)
+    End Sub
+
+    Private Sub UncheckAllFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UncheckAllFilesToolStripMenuItem.Click, UncheckAllFilesToolStripMenuItem1.Click, UncheckAllToolStripMenuItem.Click
+        checkFiles(lstFiles.Items, False)
+    End Sub
+
+    Private Sub CheckAllSelectedFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckAllSelectedFilesToolStripMenuItem.Click, CheckAllSelectedFilesToolStripMenuItem1.Click
+        checkFiles(lstFiles.SelectedItems, True)
+    End Sub
+
+    Private Sub UncheckSelectedFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UncheckSelectedFilesToolStripMenuItem.Click, UncheckAllSelectedFilesToolStripMenuItem.Click
+        checkFiles(lstFiles.SelectedItems, False)
+    End Sub
+
+    Private Sub SelectAndCheckAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAndCheckAllToolStripMenuItem.Click
+        SelectAllToolStripMenuItem.PerformClick()
+        checkFiles(lstFiles.Items, True)
+    End Sub
+
+    Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
+        For Each flv As ListViewItem In lstFiles.Items
+            flv.Selected = True
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Lists the checked files in frmCheckedFiles, in the same order, and unchecks in the list each
+    ''' file the user unchecked there.
+    ''' </summary>
+    Private Sub ListCheckedFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListCheckedFilesToolStripMenuItem.Click, ShowChekedFilesToolStripMenuItem.Click, CheckedDocumentsToolStripMenuItem.Click, ListCheckedFilesMenuItem.Click
+        Dim checkedFiles(lstFiles.CheckedItems.Count - 1) As ListViewItem
+        lstFiles.CheckedItems.CopyTo(checkedFiles, 0)
+        If frmCheckedFiles.ShowDialog() = DialogResult.OK Then
+            For intI As Integer = 0 To checkedFiles.Length - 1
+                checkedFiles(intI).Checked = frmCheckedFiles.clstCheckedFiles.GetItemChecked(intI)
+            Next
+        End If
+    End Sub
+#End Region
+
 #Region "Splitting and merging"
     ''' <summary>
     ''' Opens a PDF through Acrobat's automation object, which the caller closes.
@@ -585,7 +634,7 @@ Partial Public Class frmMain
     Private Sub ManuallySplitDocumentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManuallySplitDocumentToolStripMenuItem.Click, ManuallySplitDocumentToolStripMenuItem1.Click, ManuallySplitToolStripMenuItem.Click
         If lstFiles.SelectedItems.Count = 0 OrElse Path.GetExtension(lstFiles.SelectedItems(0).Tag).ToLower <> ".pdf" Then Exit Sub
         Dim file As String = lstFiles.SelectedItems(0).Tag
-        Dim strPages As String = InputBox("At which pages do the new documents start?  For example, 3,5 makes documents of pages 1-2, 3-4 and 5 to the end.", "Manually Split Document")
+        Dim strPages As String = InputBox("Start new documents at pages (e.g. 3,5):", "Manually Split Document")
         If strPages.Trim = "" Then Exit Sub
         Try
             Dim pdf As Object = openPDF(file)

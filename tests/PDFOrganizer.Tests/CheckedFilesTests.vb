@@ -1,0 +1,68 @@
+Public Class CheckedFilesTests
+    Inherits ProgramTest
+
+    Private Function Checked() As String()
+        Return Main.lstFiles.CheckedItems.Cast(Of ListViewItem).Select(Function(flv) flv.Text).OrderBy(Function(name) name).ToArray()
+    End Function
+
+    Private Sub StartWithFiles()
+        MakeFile("a.txt")
+        MakeFile("b.txt")
+        MakeFile("c.txt")
+        StartProgram()
+    End Sub
+
+    <Test>
+    Public Sub CheckAndUncheckAllOrTheSelectedFiles()
+        StartWithFiles()
+        Main.CheckAllFilesToolStripMenuItem.PerformClick()
+        Assert.That(Checked(), [Is].EqualTo({"a.txt", "b.txt", "c.txt"}))
+        Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("3 Files Checked"))
+        Item("b.txt").Selected = True
+        Main.UncheckAllSelectedFilesToolStripMenuItem.PerformClick()
+        Assert.That(Checked(), [Is].EqualTo({"a.txt", "c.txt"}))
+        Main.UncheckAllToolStripMenuItem.PerformClick()
+        Assert.That(Checked(), [Is].Empty)
+        Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("0 Files Checked"))
+        Item("c.txt").Selected = True
+        Main.CheckAllSelectedFilesToolStripMenuItem1.PerformClick()
+        Assert.That(Checked(), [Is].EqualTo({"b.txt", "c.txt"}))
+        Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("2 Files Checked"))
+    End Sub
+
+    <Test>
+    Public Sub SelectAllAndSelectAndCheckAll()
+        StartWithFiles()
+        Main.SelectAllToolStripMenuItem.PerformClick()
+        Assert.That(Main.lstFiles.SelectedItems.Count, [Is].EqualTo(3))
+        Assert.That(Checked(), [Is].Empty)
+        Main.lstFiles.SelectedItems.Clear()
+        Main.SelectAndCheckAllToolStripMenuItem.PerformClick()
+        Assert.That(Main.lstFiles.SelectedItems.Count, [Is].EqualTo(3))
+        Assert.That(Checked(), [Is].EqualTo({"a.txt", "b.txt", "c.txt"}))
+    End Sub
+
+    <Test>
+    Public Sub TheCheckedFilesDialogUnchecksWhatIsUncheckedThereOnOKOnly()
+        StartWithFiles()
+        Item("a.txt").Checked = True
+        Item("c.txt").Checked = True
+        Answer("Cancel")
+        Main.ListCheckedFilesMenuItem.PerformClick()
+        Assert.That(Checked(), [Is].EqualTo({"a.txt", "c.txt"}))
+        Dim timer As New Timer()
+        AddHandler timer.Tick,
+            Sub()
+                If PDF_Organizer.My.MyProject.Forms.frmCheckedFiles.Visible Then
+                    timer.Stop()
+                    Dim list As CheckedListBox = PDF_Organizer.My.MyProject.Forms.frmCheckedFiles.clstCheckedFiles
+                    list.SetItemChecked(list.Items.IndexOf("c.txt"), False)
+                    PDF_Organizer.My.MyProject.Forms.frmCheckedFiles.btnCheckedFilesOK.PerformClick()
+                End If
+            End Sub
+        timer.Start()
+        Main.CheckedDocumentsToolStripMenuItem.PerformClick()
+        Assert.That(Checked(), [Is].EqualTo({"a.txt"}))
+        Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("1 Files Checked"))
+    End Sub
+End Class
