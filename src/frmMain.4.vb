@@ -600,13 +600,9 @@ Partial Public Class frmMain
     ''' </summary>
     Sub savePDFPart(ByVal source As Object, ByVal file As String, ByVal firstPage As Integer, ByVal pageCount As Integer)
         Dim part As Object = CreateObject("AcroExch.PDDoc")
-        Dim appendix As Integer = 0
-        Do While (IO.File.Exists(Path.GetDirectoryName(file) & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file)) = True)
-            appendix += 1
-        Loop
         part.Create()
         part.InsertPages(-1, source, firstPage, pageCount, 0)
-        part.Save(1, Path.GetDirectoryName(file) & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file))
+        part.Save(1, numberedName(file, Path.GetDirectoryName(file)))
         part.Close()
     End Sub
 
@@ -723,7 +719,85 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Form listview context menu selections"
-    Private Sub filesRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filesRename.Click
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click, filesOpen.Click, lstFiles.MouseDoubleClick
+        For Each flv As ListViewItem In lstFiles.SelectedItems
+            ' Mono starts no associated program for a document, so there xdg-open opens it.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", Chr(34) & flv.Tag & Chr(34))
+            Else
+                Process.Start(CStr(flv.Tag))
+            End If
+        Next
+    End Sub
+
+    Private Sub filesDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filesDelete.Click
+        Dim strFiles As String
+        If lstFiles.SelectedItems.Count = 0 Then Exit Sub
+        If lstFiles.SelectedItems.Count = 1 Then
+            strFiles = "'" & lstFiles.SelectedItems(0).Text & "'"
+        Else
+            strFiles = "these " & lstFiles.SelectedItems.Count & " files"
+        End If
+        ' The folder watcher takes the deleted files out of the list.
+        If MsgBox("Are you sure you want to delete " & strFiles & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete") = MsgBoxResult.Yes Then
+            For Each flv As ListViewItem In lstFiles.SelectedItems
+                File.Delete(flv.Tag)
+            Next
+        End If
+    End Sub
+
+    Private Sub filesDuplicate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filesDuplicate.Click
+        If lstFiles.SelectedItems.Count = 0 Then Exit Sub
+        Dim strFile As String = lstFiles.SelectedItems(0).Tag
+        Dim newFile As String = showFileDialog("What would you like to call the copy?", "", expFolders.SelectedItem.Path, Path.GetFileName(strFile), "", True, True)
+        If newFile <> "2" Then
+            File.Copy(strFile, newFile)
+        End If
+    End Sub
+
+    Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click, filesCopy.Click
+        Dim files As New Specialized.StringCollection
+        For Each flv As ListViewItem In lstFiles.SelectedItems
+            files.Add(flv.Tag)
+        Next
+        If files.Count > 0 Then Clipboard.SetFileDropList(files)
+    End Sub
+
+    ''' <summary>
+    ''' Copies the clipboard's files into the selected folder, asking about a name that is already
+    ''' there, as the drops onto the list do.
+    ''' </summary>
+    Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click, filesPaste.Click
+        If Not Clipboard.ContainsFileDropList() Then Exit Sub
+        Try
+            For Each strFile As String In Clipboard.GetFileDropList()
+                Dim newFile As String = expFolders.SelectedItem.Path & "\" & Path.GetFileName(strFile)
+                If File.Exists(newFile) Then
+                    Me.Activate()
+                    newFile = showFileDialog("A file already exists with that name.  What would you like to call this new file instead?", "Are you sure you want to cancel copying the file?", expFolders.SelectedItem.Path, Path.GetFileName(strFile), "", True, True)
+                    If newFile = "5" Then newFile = numberedName(strFile, expFolders.SelectedItem.Path)
+                End If
+                If newFile <> "2" Then
+                    File.Copy(strFile, newFile)
+                End If
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The file's name in the folder as "name (n).ext", with the first free n from 0.
+    ''' </summary>
+    Function numberedName(ByVal file As String, ByVal folder As String) As String
+        Dim appendix As Integer = 0
+        Do While (IO.File.Exists(folder & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file)) = True)
+            appendix += 1
+        Loop
+        Return folder & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file)
+    End Function
+
+    Private Sub filesRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filesRename.Click, RenameToolStripMenuItem.Click
 
         ' Item(0) throws when nothing is selected.
         lstFiles.SelectedItems.Item(0).BeginEdit()
