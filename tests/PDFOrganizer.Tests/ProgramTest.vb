@@ -24,6 +24,11 @@ Public MustInherit Class ProgramTest
 
     <TearDown>
     Public Sub CloseProgram()
+        ' The form doesn't dispose its folder watchers, and each holds one of the few inotify
+        ' instances a user may have.
+        Main.fsUpdates.Dispose()
+        Main.fsSelectedFolder.Dispose()
+        Main.fsScans.Dispose()
         PDF_Organizer.My.MyProject.Forms.frmMain = Nothing
         For Each placed As String In {"options.xml", "down.png", "up.png"}
             File.Delete(Path.Combine(Application.StartupPath, placed))
