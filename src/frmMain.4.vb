@@ -451,6 +451,10 @@ Partial Public Class frmMain
             End If
             If newFile <> "2" Then
                 IO.File.Move(file, newFile)
+                If options.misc.autoEditPDFs AndAlso Path.GetExtension(newFile).ToLower = ".pdf" Then
+                    Dim info As New FileInfo(newFile)
+                    info.IsReadOnly = False
+                End If
                 ' A minimized window is restored maximized and put back in the taskbar once a scan
                 ' has been moved.
                 If WindowState = FormWindowState.Minimized Then
@@ -796,6 +800,38 @@ Partial Public Class frmMain
         Loop
         Return folder & "\" & Path.GetFileNameWithoutExtension(file) & " (" & appendix & ")" & Path.GetExtension(file)
     End Function
+
+    Private Sub RefreshThumbnailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshThumbnailToolStripMenuItem.Click
+        For Each flv As ListViewItem In lstFiles.SelectedItems
+            modCache.removeCacheFile(flv.Tag)
+            imgFileIconsL.Images.RemoveByKey(flv.Tag)
+            AddImages(flv.Tag)
+            flv.ImageKey = flv.Tag
+        Next
+    End Sub
+
+    Private Sub EnableEditingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableEditingToolStripMenuItem.Click
+        For Each flv As ListViewItem In lstFiles.SelectedItems
+            Dim info As New FileInfo(flv.Tag)
+            info.IsReadOnly = False
+        Next
+    End Sub
+
+    Private Sub DisableEditingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisableEditingToolStripMenuItem.Click
+        For Each flv As ListViewItem In lstFiles.SelectedItems
+            Dim info As New FileInfo(flv.Tag)
+            info.IsReadOnly = True
+        Next
+    End Sub
+
+    Private Sub ctxFiles_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxFiles.Opening
+        filesStatus.Text = lstFiles.SelectedItems.Count & " Files Selected"
+        filesCopy.Enabled = lstFiles.SelectedItems.Count > 0
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        MsgBox("PDF Organizer v1.0", MsgBoxStyle.Information, "About PDF Organizer")
+    End Sub
 
     Private Sub filesRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles filesRename.Click, RenameToolStripMenuItem.Click
 

@@ -63,6 +63,19 @@ Public Class FolderListTests
     End Sub
 
     <Test>
+    Public Sub RefreshThumbnailDropsTheCachedOneAndShowsTheNewImage()
+        Dim pdf As String = MakeFile("a.pdf")
+        Dim cacheFile As String = CacheRedThumbnail(pdf)
+        StartProgram()
+        Assert.That(ShowsRed(pdf))
+        Item("a.pdf").Selected = True
+        Main.RefreshThumbnailToolStripMenuItem.PerformClick()
+        Assert.That(File.Exists(cacheFile), [Is].False)
+        Assert.That(ShowsRed(pdf), [Is].False)
+        Assert.That(Item("a.pdf").ImageKey, [Is].EqualTo(pdf))
+    End Sub
+
+    <Test>
     Public Sub EachSortItemSortsTheListAndShowsItsArrow()
         File.SetLastWriteTime(MakeFile("B.txt"), #1/1/2020#)
         File.SetLastWriteTime(MakeFile("a.txt"), #1/1/2021#)
