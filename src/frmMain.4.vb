@@ -810,17 +810,13 @@ Partial Public Class frmMain
         Next
     End Sub
 
-    Private Sub EnableEditingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableEditingToolStripMenuItem.Click
+    ''' <summary>
+    ''' Editing a file is enabled by clearing its read-only attribute and disabled by setting it.
+    ''' </summary>
+    Private Sub EnableEditingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnableEditingToolStripMenuItem.Click, DisableEditingToolStripMenuItem.Click
         For Each flv As ListViewItem In lstFiles.SelectedItems
             Dim info As New FileInfo(flv.Tag)
-            info.IsReadOnly = False
-        Next
-    End Sub
-
-    Private Sub DisableEditingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisableEditingToolStripMenuItem.Click
-        For Each flv As ListViewItem In lstFiles.SelectedItems
-            Dim info As New FileInfo(flv.Tag)
-            info.IsReadOnly = True
+            info.IsReadOnly = (sender Is DisableEditingToolStripMenuItem)
         Next
     End Sub
 
