@@ -19,7 +19,11 @@ Partial Public Class frmMain
     ''' running.
     ''' </summary>
     Sub closeProgram()
+        ' Under Mono, Application.Exit raises FormClosing again, and so calls this again.
+        Static exiting As Boolean
+        If exiting Then Exit Sub
         If seriouslyExit = True Then
+            exiting = True
             saveOptions()
             Application.Exit()
         Else

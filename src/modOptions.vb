@@ -172,7 +172,7 @@ Public Module modOptions
             c = -1
             If Not node Is Nothing Then
                 c = CInt(node.InnerText)
-                ReDim frmMain.options.programs(c)
+                ReDim frmMain.options.programs(c - 1)
             End If
             If c >= 0 Then
                 ' Entries whose elements are missing from the file keep empty fields.

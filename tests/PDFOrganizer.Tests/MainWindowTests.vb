@@ -32,6 +32,17 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
+    Public Sub FileExitWritesTheOptions()
+        StartProgram("<LinkedPrograms><count>1</count><description0>Viewer</description0><command0>viewer %1</command0></LinkedPrograms>")
+        Main.ExitToolStripMenuItem.PerformClick()
+        Dim saved As String = File.ReadAllText(OptionsFile)
+        Assert.That(saved, [Does].Contain("PDF Organizer v1.0"))
+        Assert.That(saved, [Does].Contain("<ScansTo>" & docs & "</ScansTo>"))
+        Assert.That(saved, [Does].Contain("<count>1</count>"))
+        Assert.That(saved, [Does].Contain("<description0>Viewer</description0>"))
+    End Sub
+
+    <Test>
     Public Sub ALinkedProgramRunsOnTheCheckedFilesItsExtensionsAccept()
         Dim script As String = Path.Combine(root, "record.sh")
         Dim calls As String = Path.Combine(root, "calls.txt")
