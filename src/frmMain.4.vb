@@ -680,11 +680,9 @@ Partial Public Class frmMain
                     Dim pageCount As Integer = pdf.GetNumPages
                     If pageCount = 1 Then
                         MsgBox("'" & flv.Text & "' has only one page.", MsgBoxStyle.Exclamation, "Remove Page")
-                    ElseIf firstPage Then
-                        pdf.DeletePages(0, 0)
-                        pdf.Save(1, flv.Tag)
                     Else
-                        pdf.DeletePages(pageCount - 1, pageCount - 1)
+                        Dim intPage As Integer = If(firstPage, 0, pageCount - 1)
+                        pdf.DeletePages(intPage, intPage)
                         pdf.Save(1, flv.Tag)
                     End If
                     pdf.Close()
