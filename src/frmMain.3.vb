@@ -400,9 +400,9 @@ Partial Public Class frmMain
         If e.Label IsNot Nothing Then
             ' Under Mono, Enter in the edit box leaves a line break at the end of the label.
             Dim strLabel As String = e.Label.TrimEnd(ControlChars.Cr, ControlChars.Lf)
-            ' The item's text still holds the old name here, so it gives the source path. The new
-            ' path is then stored back in Tag.
-            File.Move(expFolders.SelectedItem.Path & "\" & lstFiles.SelectedItems(0).Text, expFolders.SelectedItem.Path & "\" & strLabel)
+            ' The edited item's text still holds the old name here, so it gives the source path.
+            ' The new path is then stored back in Tag.
+            File.Move(expFolders.SelectedItem.Path & "\" & lstFiles.Items(e.Item).Text, expFolders.SelectedItem.Path & "\" & strLabel)
             lstFiles.Items.Item(e.Item).Tag = expFolders.SelectedItem.Path & "\" & strLabel
             ' The folder watcher's events update the list, and they find the item by its old name.
             e.CancelEdit = True

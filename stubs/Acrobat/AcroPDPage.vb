@@ -16,10 +16,11 @@ Public Class AcroPDPage
     End Function
 
     Public Function CopyToClipboard(ByVal rect As AcroRect, ByVal x As Integer, ByVal y As Integer, ByVal zoom As Integer) As Boolean
-        Using blank As New Bitmap(Math.Max(1, (rect.Right - rect.Left) * zoom \ 100), Math.Max(1, (rect.Bottom - rect.Top) * zoom \ 100))
-            Graphics.FromImage(blank).Clear(Color.White)
-            Clipboard.SetImage(blank)
-        End Using
+        ' The bitmap belongs to the clipboard from here on, which may serve it later: it is not
+        ' disposed.
+        Dim blank As New Bitmap(Math.Max(1, (rect.Right - rect.Left) * zoom \ 100), Math.Max(1, (rect.Bottom - rect.Top) * zoom \ 100))
+        Graphics.FromImage(blank).Clear(Color.White)
+        Clipboard.SetImage(blank)
         Return True
     End Function
 End Class

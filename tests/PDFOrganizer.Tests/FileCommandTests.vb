@@ -94,10 +94,10 @@ Public Class FileCommandTests
 
     <Test>
     Public Sub PasteWithoutFilesOnTheClipboardDoesNothing()
-        MakeFile("a.txt")
+        ' Listing the PDF tries its thumbnail, which goes through the clipboard.
+        MakePdf("a.pdf", 1)
         StartProgram()
-        Clipboard.SetText("a.txt")
         Main.PasteToolStripMenuItem.PerformClick()
-        Assert.That(Files(docs), [Is].EqualTo({"a.txt"}))
+        Assert.That(Files(docs), [Is].EqualTo({"a.pdf"}))
     End Sub
 End Class

@@ -21,16 +21,18 @@ Public Class FolderListTests
     <Test>
     Public Sub RenamingByLabelEditMovesTheFile()
         MakeFile("a.txt")
+        MakeFile("b.txt")
         StartProgram()
-        Item("a.txt").Selected = True
-        ' As the list's edit box does under Mono, where Enter leaves a line break in the label.
-        Dim edit As New LabelEditEventArgs(Item("a.txt").Index, "b.txt" & vbLf)
+        ' As Mono does when a click on another file ends the edit, and as its edit box does when
+        ' Enter ends it, leaving a line break in the label.
+        Item("b.txt").Selected = True
+        Dim edit As New LabelEditEventArgs(Item("a.txt").Index, "c.txt" & vbLf)
         GetType(ListView).GetMethod("OnAfterLabelEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.lstFiles, {edit})
         If Not edit.CancelEdit Then Item("a.txt").Text = edit.Label
         Pump()
-        Assert.That(Directory.GetFiles(docs), [Is].EqualTo({Path.Combine(docs, "b.txt")}))
-        Assert.That(Names(), [Is].EqualTo({"b.txt"}))
-        Assert.That(Main.lstFiles.Items(0).Tag, [Is].EqualTo(Path.Combine(docs, "b.txt")))
+        Assert.That(Directory.GetFiles(docs).OrderBy(Function(file) file), [Is].EqualTo({Path.Combine(docs, "b.txt"), Path.Combine(docs, "c.txt")}))
+        Assert.That(Names(), [Is].EquivalentTo({"b.txt", "c.txt"}))
+        Assert.That(Main.lstFiles.Items.Cast(Of ListViewItem).Single(Function(flv) flv.Text = "c.txt").Tag, [Is].EqualTo(Path.Combine(docs, "c.txt")))
     End Sub
 
     ''' <summary>Puts a red thumbnail where getThumbnail looks for the PDF's.</summary>

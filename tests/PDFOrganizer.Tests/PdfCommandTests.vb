@@ -4,18 +4,6 @@ Imports PdfSharp.Pdf.IO
 Public Class PdfCommandTests
     Inherits ProgramTest
 
-    ''' <summary>Makes a PDF whose page n (from 1) is 100 * n points wide.</summary>
-    Private Function MakePdf(ByVal name As String, ByVal pages As Integer) As String
-        Dim file As String = Path.Combine(docs, name)
-        Using pdf As New PdfDocument()
-            For n As Integer = 1 To pages
-                pdf.AddPage().Width = PdfSharp.Drawing.XUnit.FromPoint(100 * n)
-            Next
-            pdf.Save(file)
-        End Using
-        Return file
-    End Function
-
     ''' <summary>The widths of the file's pages, in hundreds of points: the pages it holds.</summary>
     Private Function Pages(ByVal name As String) As Integer()
         Using pdf As PdfDocument = PdfReader.Open(Path.Combine(docs, name), PdfDocumentOpenMode.Import)

@@ -63,6 +63,18 @@ Public MustInherit Class ProgramTest
         Return file
     End Function
 
+    ''' <summary>Makes a PDF whose page n (from 1) is 100 * n points wide.</summary>
+    Protected Function MakePdf(ByVal name As String, ByVal pages As Integer) As String
+        Dim file As String = Path.Combine(docs, name)
+        Using pdf As New PdfSharp.Pdf.PdfDocument()
+            For n As Integer = 1 To pages
+                pdf.AddPage().Width = PdfSharp.Drawing.XUnit.FromPoint(100 * n)
+            Next
+            pdf.Save(file)
+        End Using
+        Return file
+    End Function
+
     ''' <summary>Lets the form handle its queued messages and watcher events.</summary>
     Protected Sub Pump(Optional ByVal milliseconds As Integer = 300)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
