@@ -82,6 +82,16 @@ Public Class ExpTree
     End Sub
 
     ''' <summary>
+    ''' While files are dragged over the tree, the folder under the pointer becomes the selected
+    ''' folder, as for a click, so a drop goes into it. The event's X and Y are screen coordinates.
+    ''' </summary>
+    Protected Overrides Sub OnDragOver(ByVal e As DragEventArgs)
+        Dim node As TreeNode = GetNodeAt(PointToClient(New Point(e.X, e.Y)))
+        If node IsNot Nothing AndAlso node IsNot SelectedNode Then SelectedNode = node
+        MyBase.OnDragOver(e)
+    End Sub
+
+    ''' <summary>
     ''' Expands the tree down to the folder and selects it. An empty or missing path does nothing.
     ''' </summary>
     Public Sub ExpandANode(ByVal folder As String)

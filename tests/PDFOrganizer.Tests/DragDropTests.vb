@@ -1,0 +1,31 @@
+Imports System.Reflection
+
+Public Class DragDropTests
+    Inherits ProgramTest
+
+    Private Function Files(ByVal folder As String) As String()
+        Return Directory.GetFiles(folder).Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name).ToArray()
+    End Function
+
+    ''' <summary>Raises the control's drag event, as Windows Forms does for a drag at that point.</summary>
+    Private Sub Drag(ByVal target As Control, ByVal drag As String, ByVal files As String(), ByVal screenPoint As Point)
+        Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, screenPoint.X, screenPoint.Y, DragDropEffects.All, DragDropEffects.Copy)
+        GetType(Control).GetMethod("On" & drag, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    <Test>
+    Public Sub AFileDroppedOnAFolderOfTheTreeMovesThere()
+        Dim out As String = Path.Combine(root, "out")
+        Directory.CreateDirectory(out)
+        Dim a As String = MakeFile("a.pdf")
+        StartProgram()
+        Dim node As TreeNode = Main.expFolders.SelectedNode.Parent.Nodes.Cast(Of TreeNode).Single(Function(folder) folder.Text = "out")
+        Dim over As Point = Main.expFolders.PointToScreen(New Point(node.Bounds.Left + 5, node.Bounds.Top + 5))
+        Drag(Main.expFolders, "DragEnter", {a}, over)
+        Drag(Main.expFolders, "DragOver", {a}, over)
+        Assert.That(Main.expFolders.SelectedItem.Path, [Is].EqualTo(out))
+        Drag(Main.expFolders, "DragDrop", {a}, over)
+        Assert.That(Files(out), [Is].EqualTo({"a.pdf"}))
+        Assert.That(Files(docs), [Is].Empty)
+    End Sub
+End Class
