@@ -183,6 +183,9 @@ Public Class frmOptions
         Next
         ' Read again because the loop used a as its counter.
         a = lstLinkedPrograms.SelectedIndex
+        ' With nothing selected the removed program's boxes are not written back over the row that
+        ' takes its place, and selecting a row below reloads them.
+        lstLinkedPrograms.SelectedIndex = -1
         'then remove the one at the end...
         lstLinkedPrograms.Items.RemoveAt(lstLinkedPrograms.Items.Count - 1)
         ' An upper bound of Count - 1 makes the array exactly as long as the list and drops any
@@ -223,7 +226,9 @@ Public Class frmOptions
             frmMain.options.programs(a - 1) = frmMain.options.programs(a)
             frmMain.options.programs(a) = tempData
 
-            ' Selecting the moved row raises SelectedIndexChanged, which reloads the detail boxes.
+            ' Selecting the moved row raises SelectedIndexChanged, which writes the detail boxes back
+            ' and reloads them. They show the moved program, so they go back to its new row.
+            currentProgramIndex = a - 1
             lstLinkedPrograms.SelectedIndex = a - 1
         End If
 
@@ -247,6 +252,7 @@ Public Class frmOptions
             frmMain.options.programs(a + 1) = frmMain.options.programs(a)
             frmMain.options.programs(a) = tempData
 
+            currentProgramIndex = a + 1
             lstLinkedPrograms.SelectedIndex = a + 1
         End If
     End Sub

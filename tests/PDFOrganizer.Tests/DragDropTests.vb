@@ -28,4 +28,18 @@ Public Class DragDropTests
         Assert.That(Files(out), [Is].EqualTo({"a.pdf"}))
         Assert.That(Files(docs), [Is].Empty)
     End Sub
+
+    <Test>
+    Public Sub FilesDroppedOnTheListMoveIntoTheSelectedFolderAskingOnAClash()
+        Dim outside As String = Path.Combine(root, "outside")
+        Directory.CreateDirectory(outside)
+        Dim dropped As String() = {MakeFile("a.txt", outside), MakeFile("x.txt", outside)}
+        MakeFile("a.txt")
+        StartProgram()
+        Answer("OK", "b")
+        Drag(Main.lstFiles, "DragDrop", dropped, Main.lstFiles.PointToScreen(New Point(50, 50)))
+        Assert.That(answered, [Is].EqualTo({"frmFileDialog"}))
+        Assert.That(Files(docs), [Is].EqualTo({"a.txt", "b.txt", "x.txt"}))
+        Assert.That(Files(outside), [Is].Empty)
+    End Sub
 End Class

@@ -22,13 +22,16 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
-    Public Sub ClosingTheWindowWarnsAndHidesToTheTray()
+    Public Sub ClosingTheWindowWarnsAndHidesToTheTrayWhoseShowBringsItBack()
         StartProgram()
         Answer("OK")
         Main.Close()
         Assert.That(answered, [Is].EqualTo({"PDF Organizer"}))
         Assert.That(Main.Visible, [Is].False)
         Assert.That(File.ReadAllText(OptionsFile), [Is].Not.Contains("PDF Organizer v1.0"))
+        Main.ToolStripMenuItem3.PerformClick()
+        Assert.That(Main.Visible)
+        Assert.That(Main.ShowInTaskbar)
     End Sub
 
     <Test>

@@ -48,10 +48,13 @@ Public MustInherit Class ProgramTest
         End Get
     End Property
 
-    ''' <summary>Writes options.xml for the test's folders and shows the main window.</summary>
+    ''' <summary>
+    ''' Writes options.xml for the test's folders and shows the main window. The extra elements come
+    ''' first, so the program reads them in place of the ones here.
+    ''' </summary>
     Protected Function StartProgram(Optional ByVal extra As String = "") As frmMain
-        File.WriteAllText(OptionsFile, "<General><ScansFrom>" & scans & "</ScansFrom><ScansTo>" & docs & "</ScansTo>" &
-            "<FilenamePrompt>False</FilenamePrompt><Cache><Location>" & cache & "</Location></Cache>" & extra & "</General>")
+        File.WriteAllText(OptionsFile, "<General>" & extra & "<ScansFrom>" & scans & "</ScansFrom><ScansTo>" & docs & "</ScansTo>" &
+            "<FilenamePrompt>False</FilenamePrompt><Cache><Location>" & cache & "</Location></Cache></General>")
         Main.Show()
         Pump()
         Return Main
@@ -118,6 +121,20 @@ Public MustInherit Class ProgramTest
                         End If
                     End If
                 Next
+            End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>Does this to the dialog once it is shown.</summary>
+    Protected Sub WhenShown(ByVal dialog As Form, ByVal action As Action)
+        Dim timer As New Timer()
+        timer.Interval = 100
+        AddHandler timer.Tick,
+            Sub()
+                If dialog.Visible Then
+                    timer.Stop()
+                    action()
+                End If
             End Sub
         timer.Start()
     End Sub
