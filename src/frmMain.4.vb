@@ -612,18 +612,20 @@ Partial Public Class frmMain
         part.Close()
     End Sub
 
-    Private Sub SplitDocumentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SplitDocumentToolStripMenuItem.Click, SplitDocumentToolStripMenuItem1.Click, SplitDocumentToolStripMenuItem2.Click
+    ''' <summary>
+    ''' Opens each selected PDF and hands it, with its page count, to the command's work. A PDF of
+    ''' one page is only reported, under the command's title.
+    ''' </summary>
+    Sub eachSelectedPDF(ByVal title As String, ByVal work As Action(Of ListViewItem, Object, Integer))
         Try
             For Each flv As ListViewItem In lstFiles.SelectedItems
                 If Path.GetExtension(flv.Tag).ToLower = ".pdf" Then
                     Dim pdf As Object = openPDF(flv.Tag)
                     Dim pageCount As Integer = pdf.GetNumPages
                     If pageCount = 1 Then
-                        MsgBox("'" & flv.Text & "' has only one page.", MsgBoxStyle.Exclamation, "Split Document")
+                        MsgBox("'" & flv.Text & "' has only one page.", MsgBoxStyle.Exclamation, title)
                     Else
-                        For intI As Integer = 0 To pageCount - 1
-                            savePDFPart(pdf, flv.Tag, intI, 1)
-                        Next
+                        work(flv, pdf, pageCount)
                     End If
                     pdf.Close()
                 End If
@@ -631,6 +633,15 @@ Partial Public Class frmMain
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    Private Sub SplitDocumentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SplitDocumentToolStripMenuItem.Click, SplitDocumentToolStripMenuItem1.Click, SplitDocumentToolStripMenuItem2.Click
+        eachSelectedPDF("Split Document",
+            Sub(flv, pdf, pageCount)
+                For intI As Integer = 0 To pageCount - 1
+                    savePDFPart(pdf, flv.Tag, intI, 1)
+                Next
+            End Sub)
     End Sub
 
     Private Sub ManuallySplitDocumentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManuallySplitDocumentToolStripMenuItem.Click, ManuallySplitDocumentToolStripMenuItem1.Click, ManuallySplitToolStripMenuItem.Click
@@ -675,24 +686,12 @@ Partial Public Class frmMain
     ''' Removes the first or the last page of each selected PDF and saves it over the file.
     ''' </summary>
     Sub removePage(ByVal firstPage As Boolean)
-        Try
-            For Each flv As ListViewItem In lstFiles.SelectedItems
-                If Path.GetExtension(flv.Tag).ToLower = ".pdf" Then
-                    Dim pdf As Object = openPDF(flv.Tag)
-                    Dim pageCount As Integer = pdf.GetNumPages
-                    If pageCount = 1 Then
-                        MsgBox("'" & flv.Text & "' has only one page.", MsgBoxStyle.Exclamation, "Remove Page")
-                    Else
-                        Dim intPage As Integer = If(firstPage, 0, pageCount - 1)
-                        pdf.DeletePages(intPage, intPage)
-                        pdf.Save(1, flv.Tag)
-                    End If
-                    pdf.Close()
-                End If
-            Next
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+        eachSelectedPDF("Remove Page",
+            Sub(flv, pdf, pageCount)
+                Dim intPage As Integer = If(firstPage, 0, pageCount - 1)
+                pdf.DeletePages(intPage, intPage)
+                pdf.Save(1, flv.Tag)
+            End Sub)
     End Sub
 
     Private Sub MergeDocumentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MergeDocumentsToolStripMenuItem.Click, MergeDocumentsToolStripMenuItem1.Click, MergingToolStripMenuItem.Click

@@ -50,17 +50,12 @@ Public Class CheckedFilesTests
         Answer("Cancel")
         Main.ListCheckedFilesMenuItem.PerformClick()
         Assert.That(Checked(), [Is].EqualTo({"a.txt", "c.txt"}))
-        Dim timer As New Timer()
-        AddHandler timer.Tick,
+        Dim dialog As frmCheckedFiles = PDF_Organizer.My.MyProject.Forms.frmCheckedFiles
+        WhenShown(dialog,
             Sub()
-                If PDF_Organizer.My.MyProject.Forms.frmCheckedFiles.Visible Then
-                    timer.Stop()
-                    Dim list As CheckedListBox = PDF_Organizer.My.MyProject.Forms.frmCheckedFiles.clstCheckedFiles
-                    list.SetItemChecked(list.Items.IndexOf("c.txt"), False)
-                    PDF_Organizer.My.MyProject.Forms.frmCheckedFiles.btnCheckedFilesOK.PerformClick()
-                End If
-            End Sub
-        timer.Start()
+                dialog.clstCheckedFiles.SetItemChecked(dialog.clstCheckedFiles.Items.IndexOf("c.txt"), False)
+                dialog.btnCheckedFilesOK.PerformClick()
+            End Sub)
         Main.CheckedDocumentsToolStripMenuItem.PerformClick()
         Assert.That(Checked(), [Is].EqualTo({"a.txt"}))
         Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("1 Files Checked"))

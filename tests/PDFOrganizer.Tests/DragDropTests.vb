@@ -3,10 +3,6 @@ Imports System.Reflection
 Public Class DragDropTests
     Inherits ProgramTest
 
-    Private Function Files(ByVal folder As String) As String()
-        Return Directory.GetFiles(folder).Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name).ToArray()
-    End Function
-
     ''' <summary>Raises the control's drag event, as Windows Forms does for a drag at that point.</summary>
     Private Sub Drag(ByVal target As Control, ByVal drag As String, ByVal files As String(), ByVal screenPoint As Point)
         Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, screenPoint.X, screenPoint.Y, DragDropEffects.All, DragDropEffects.Copy)

@@ -1,10 +1,6 @@
 Public Class FileCommandTests
     Inherits ProgramTest
 
-    Private Function Files(ByVal folder As String) As String()
-        Return Directory.GetFiles(folder).Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name).ToArray()
-    End Function
-
     <Test>
     Public Sub OpenStartsTheSystemsProgramForEachSelectedFile()
         Dim bin As String = Path.Combine(root, "bin")

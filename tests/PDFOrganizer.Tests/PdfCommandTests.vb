@@ -11,10 +11,6 @@ Public Class PdfCommandTests
         End Using
     End Function
 
-    Private Function Files() As String()
-        Return Directory.GetFiles(docs).Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name).ToArray()
-    End Function
-
     Private Sub StartWithSelected(ByVal ParamArray names As String())
         StartProgram()
         For Each name As String In names
@@ -28,7 +24,7 @@ Public Class PdfCommandTests
         MakeFile("notes.txt")
         StartWithSelected("doc.pdf", "notes.txt")
         Main.SplitDocumentToolStripMenuItem.PerformClick()
-        Assert.That(Files(), [Is].EqualTo({"doc (0).pdf", "doc (1).pdf", "doc (2).pdf", "doc.pdf", "notes.txt"}))
+        Assert.That(Files(docs), [Is].EqualTo({"doc (0).pdf", "doc (1).pdf", "doc (2).pdf", "doc.pdf", "notes.txt"}))
         Assert.That(Pages("doc (1).pdf"), [Is].EqualTo({2}))
         Assert.That(Pages("doc.pdf"), [Is].EqualTo({1, 2, 3}))
     End Sub
@@ -42,7 +38,7 @@ Public Class PdfCommandTests
         Answer("OK")
         Main.RemoveLastPageToolStripMenuItem1.PerformClick()
         Assert.That(answered, [Is].EqualTo({"Split Document", "Remove Page"}))
-        Assert.That(Files(), [Is].EqualTo({"one.pdf"}))
+        Assert.That(Files(docs), [Is].EqualTo({"one.pdf"}))
         Assert.That(Pages("one.pdf"), [Is].EqualTo({1}))
     End Sub
 
@@ -52,7 +48,7 @@ Public Class PdfCommandTests
         StartWithSelected("doc.pdf")
         Answer("OK", "5, 3")
         Main.ManuallySplitToolStripMenuItem.PerformClick()
-        Assert.That(Files(), [Is].EqualTo({"doc (0).pdf", "doc (1).pdf", "doc (2).pdf", "doc.pdf"}))
+        Assert.That(Files(docs), [Is].EqualTo({"doc (0).pdf", "doc (1).pdf", "doc (2).pdf", "doc.pdf"}))
         Assert.That(Pages("doc (0).pdf"), [Is].EqualTo({1, 2}))
         Assert.That(Pages("doc (1).pdf"), [Is].EqualTo({3, 4}))
         Assert.That(Pages("doc (2).pdf"), [Is].EqualTo({5}))
@@ -66,7 +62,7 @@ Public Class PdfCommandTests
         Answer("OK")
         Main.ManuallySplitDocumentToolStripMenuItem1.PerformClick()
         Assert.That(answered(1), [Is].EqualTo("Manually Split Document"))
-        Assert.That(Files(), [Is].EqualTo({"doc.pdf"}))
+        Assert.That(Files(docs), [Is].EqualTo({"doc.pdf"}))
     End Sub
 
     <Test>

@@ -66,6 +66,11 @@ Public MustInherit Class ProgramTest
         Return file
     End Function
 
+    ''' <summary>The names of the folder's files, in order.</summary>
+    Protected Function Files(ByVal folder As String) As String()
+        Return Directory.GetFiles(folder).Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name).ToArray()
+    End Function
+
     ''' <summary>Makes a PDF whose page n (from 1) is 100 * n points wide.</summary>
     Protected Function MakePdf(ByVal name As String, ByVal pages As Integer) As String
         Dim file As String = Path.Combine(docs, name)

@@ -3,10 +3,6 @@ Public Class ScanTests
 
     Private Const Prompt As String = "<FilenamePrompt>True</FilenamePrompt>"
 
-    Private Function Files(ByVal folder As String) As String()
-        Return Directory.GetFiles(folder).Select(Function(file) Path.GetFileName(file)).OrderBy(Function(name) name).ToArray()
-    End Function
-
     <Test>
     Public Sub AScanArrivingIsMovedUnderTheNameTypedWithItsExtension()
         StartProgram(Prompt)
