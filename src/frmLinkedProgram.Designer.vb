@@ -135,7 +135,7 @@ Partial Class frmLinkedProgram
         '
         Me.dlgBrowse.Filter = "Programs (*.exe)|*.exe|Images (.jpg, .bmp, .gif, .ico)|*.jpg;*.bmp;*.gif;*.ico|All" & _
             " Files (*.*)|*.*"
-        Me.dlgBrowse.InitialDirectory = """c:\program files"""
+        Me.dlgBrowse.InitialDirectory = "c:\program files"
         '
         'btnBrowseCmd
         '

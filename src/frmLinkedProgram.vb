@@ -15,8 +15,9 @@ Public Class frmLinkedProgram
         If dlgBrowse.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim ext As String = Path.GetExtension(dlgBrowse.FileName).ToLower
             iconName = dlgBrowse.FileName
+            If picIcon.Image IsNot Nothing Then picIcon.Image.Dispose()
             If ext = ".jpg" Or ext = ".gif" Or ext = ".bmp" Or ext = ".ico" Then
-                picIcon.Image = Image.FromFile(iconName)
+                picIcon.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(iconName)))
                 iconImage = True
             Else
                 picIcon.Image = Icon.ExtractAssociatedIcon(iconName).ToBitmap

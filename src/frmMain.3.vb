@@ -65,26 +65,26 @@ Partial Public Class frmMain
                     toolButton = toolbar.Items.Add("", Nothing, AddressOf toolbarClicked)
                     toolButton.Tag = intI
                     toolButton.ToolTipText = options.programs(intI).desc
-                    If options.programs(intI).iconImage = True Then
-                        toolButton.Image = Image.FromFile(options.programs(intI).icon)
-                    Else
-                        ' A quoted command takes its path from between the first and second quote.
-                        ' For "C:\a b\x.exe" /p the closing quote is at 12, so Substring(1, 11)
-                        ' gives C:\a b\x.exe.
-                        If options.programs(intI).cmd.Chars(0) = Chr(34) Then
-                            intTmp = options.programs(intI).cmd.IndexOf(Chr(34), 1)
-                            toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, intTmp - 1)).ToBitmap
+                    ' If no icon can be read, from the image, the program, an empty command or one
+                    ' without its closing quote, the button shows this program's own icon.
+                    Try
+                        If options.programs(intI).iconImage = True Then
+                            toolButton.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(options.programs(intI).icon)))
                         Else
-                            Try
-                                ' An unquoted command uses the text before the first space. If no
-                                ' icon can be read from it, the button shows this program's own
-                                ' icon.
+                            ' A quoted command takes its path from between the first and second quote.
+                            ' For "C:\a b\x.exe" /p the closing quote is at 12, so Substring(1, 11)
+                            ' gives C:\a b\x.exe.
+                            If options.programs(intI).cmd.Chars(0) = Chr(34) Then
+                                intTmp = options.programs(intI).cmd.IndexOf(Chr(34), 1)
+                                toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, intTmp - 1)).ToBitmap
+                            Else
+                                ' An unquoted command uses the text before the first space.
                                 toolButton.Image = Icon.ExtractAssociatedIcon(Split(options.programs(intI).cmd, " ")(0)).ToBitmap
-                            Catch
-                                toolButton.Image = Icon.ExtractAssociatedIcon(Application.ExecutablePath).ToBitmap
-                            End Try
+                            End If
                         End If
-                    End If
+                    Catch
+                        toolButton.Image = Icon.ExtractAssociatedIcon(Application.ExecutablePath).ToBitmap
+                    End Try
                 End If
             Next
         End If
@@ -129,10 +129,11 @@ Partial Public Class frmMain
         End If
     End Sub
     ''' <summary>
-    ''' Closing the window is cancelled unless Exit was chosen from the menu. closeProgram then
-    ''' hides the form to the tray.
+    ''' Closing the window is cancelled unless Exit was chosen from the menu or Windows is shutting
+    ''' down. closeProgram then hides the form to the tray.
     ''' </summary>
     Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.WindowsShutDown Then seriouslyExit = True
         If seriouslyExit = True Then
             e.Cancel = False
         Else
@@ -172,8 +173,8 @@ Partial Public Class frmMain
         End If
 
         ' Files already in scansFrom at startup are passed to newScanFound, not only the ones the
-        ' watcher reports later. This needs both folders set.
-        If options.scansTo <> "" AndAlso options.scansFrom <> "" Then
+        ' watcher reports later. This needs scansTo set and scansFrom there.
+        If options.scansTo <> "" AndAlso Directory.Exists(options.scansFrom) Then
             For Each newFile As String In Directory.GetFiles(options.scansFrom)
                 newScanFound(newFile)
             Next
@@ -197,20 +198,20 @@ Partial Public Class frmMain
                 toolButton = toolbar.Items.Add("", Nothing, AddressOf toolbarClicked)
                 toolButton.Tag = intI
                 toolButton.ToolTipText = options.programs(intI).desc
-                If options.programs(intI).iconImage = True Then
-                    toolButton.Image = Image.FromFile(options.programs(intI).icon)
-                Else
-                    If options.programs(intI).cmd.Chars(0) = Chr(34) Then
-                        intTmp = options.programs(intI).cmd.IndexOf(Chr(34), 1)
-                        toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, intTmp - 1)).ToBitmap
+                Try
+                    If options.programs(intI).iconImage = True Then
+                        toolButton.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(options.programs(intI).icon)))
                     Else
-                        Try
+                        If options.programs(intI).cmd.Chars(0) = Chr(34) Then
+                            intTmp = options.programs(intI).cmd.IndexOf(Chr(34), 1)
+                            toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, intTmp - 1)).ToBitmap
+                        Else
                             toolButton.Image = Icon.ExtractAssociatedIcon(Split(options.programs(intI).cmd, " ")(0)).ToBitmap
-                        Catch
-                            toolButton.Image = Icon.ExtractAssociatedIcon(Application.ExecutablePath).ToBitmap
-                        End Try
+                        End If
                     End If
-                End If
+                Catch
+                    toolButton.Image = Icon.ExtractAssociatedIcon(Application.ExecutablePath).ToBitmap
+                End Try
             End If
         Next
         'hide if the program is loaded from startup
@@ -303,6 +304,7 @@ Partial Public Class frmMain
     'On Folder Selection...show files and subfolders from the selected folder
     Private Sub expFolders_ExpTreeNodeSelected(ByVal SelPath As String, ByVal Item As ExpTreeLib.CShItem) Handles expFolders.ExpTreeNodeSelected
         lstFiles.Items.Clear()
+        imgFileIconsL.Images.Clear()
         Me.Cursor = Cursors.WaitCursor
         ' The form is disabled while the list is filled, so nothing can be clicked mid-load.
         Me.Enabled = False
@@ -323,15 +325,16 @@ Partial Public Class frmMain
         'add images!
         Dim imgIcon As Bitmap
         ' The extension check ignores case. PDFs get a thumbnail, or an icon if thumbnails are
-        ' off. JPG, BMP and GIF files are loaded as their own image.
+        ' off. JPG, BMP and GIF files are loaded as their own image, from a copy in memory, so the
+        ' file is not held.
         If Path.GetExtension(strFileName).ToLower = ".pdf" Then
             imgIcon = getThumbnail(strFileName, options.cache.showThumbnails)
         ElseIf Path.GetExtension(strFileName).ToLower = ".jpg" Then
-            imgIcon = Image.FromFile(strFileName)
+            imgIcon = Image.FromStream(New MemoryStream(File.ReadAllBytes(strFileName)))
         ElseIf Path.GetExtension(strFileName).ToLower = ".bmp" Then
-            imgIcon = Image.FromFile(strFileName)
+            imgIcon = Image.FromStream(New MemoryStream(File.ReadAllBytes(strFileName)))
         ElseIf Path.GetExtension(strFileName).ToLower = ".gif" Then
-            imgIcon = Image.FromFile(strFileName)
+            imgIcon = Image.FromStream(New MemoryStream(File.ReadAllBytes(strFileName)))
         Else
             imgIcon = Icon.ExtractAssociatedIcon(strFileName).ToBitmap
         End If
@@ -339,7 +342,8 @@ Partial Public Class frmMain
         If imgIcon Is Nothing Then
             imgIcon = Icon.ExtractAssociatedIcon(strFileName).ToBitmap
         End If
-        ' Images are keyed by full path, so two folders never share an entry.
+        ' Images are keyed by full path, so two folders never share an entry. Choosing a folder
+        ' clears them.
         imgFileIconsL.Images.Add(strFileName.ToString, imgIcon)
 
     End Sub

@@ -126,7 +126,7 @@ Partial Public Class frmMain
                         End If
                     Next
                 Catch ioe As Exception
-                    MsgBox("Error")
+                    MsgBox(ioe.Message)
                     'One of the files for some reason cannot be moved
 
                 End Try
@@ -231,8 +231,8 @@ Partial Public Class frmMain
         If lstFiles.SelectedItems.Count >= 1 Then
             statModified.Text = "Modified: " & lstFiles.SelectedItems(0).SubItems("modified").Text
             statCreated.Text = "Created: " & lstFiles.SelectedItems(0).SubItems("created").Text
-            ' The size text must convert to Integer, or this line throws.
-            Dim thing As Integer = lstFiles.SelectedItems(0).SubItems("size").Text
+            ' A Long holds the byte count of a file of 2 GB or more.
+            Dim thing As Long = lstFiles.SelectedItems(0).SubItems("size").Text
             Dim stringing As String
             If thing < 1000 Then
                 stringing = thing & "B"
@@ -335,9 +335,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub fsUpdates_Deleted(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles fsUpdates.Deleted
-        ' FindItemWithText matches the first item whose text begins with e.Name. No match is
-        ' treated as a folder change, and the tree is refreshed instead.
-        Dim lstViewItem As ListViewItem = lstFiles.FindItemWithText(e.Name)
+        ' The item is found by its whole name, which is its key. No match is treated as a folder
+        ' change, and the tree is refreshed instead.
+        Dim lstViewItem As ListViewItem = lstFiles.Items(e.Name)
         If lstViewItem Is Nothing Then
             RemoveHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
             expFolders.RefreshTree(Nothing)
@@ -350,7 +350,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub fsUpdates_Renamed(ByVal sender As Object, ByVal e As System.IO.RenamedEventArgs) Handles fsUpdates.Renamed
-        Dim lstViewItem As ListViewItem = lstFiles.FindItemWithText(e.OldName)
+        Dim lstViewItem As ListViewItem = lstFiles.Items(e.OldName)
         If lstViewItem Is Nothing Then
             RemoveHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
             expFolders.RefreshTree(Nothing)
@@ -391,9 +391,9 @@ Partial Public Class frmMain
         FileOpen(iFileNum, sFileName, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.LockRead)
         FileClose(iFileNum)
 
-        ' Any error counts as in use, including a missing file or denied access. True converts to
-        ' -1 for the Integer return.
-        Return (Err.Number > 0)
+        ' Only the IOException that another program's hold gives counts as in use: a denied access
+        ' or a missing folder doesn't end by waiting. True converts to -1 for the Integer return.
+        Return (Err.Number > 0 AndAlso Err.GetException().GetType() Is GetType(IOException))
     End Function
 #End Region
 
@@ -404,7 +404,7 @@ Partial Public Class frmMain
         ' Shows the scansTo folder so that the moved scan can be found in the list and selected.
         expFolders.ExpandANode(options.scansTo)
         lstFiles.SelectedItems.Clear()
-        Dim lstViewItem As ListViewItem = lstFiles.FindItemWithText(Path.GetFileName(newFile))
+        Dim lstViewItem As ListViewItem = lstFiles.Items(Path.GetFileName(newFile))
         If Not lstViewItem Is Nothing Then
             lstViewItem.Selected = True
             lstViewItem.EnsureVisible()
@@ -419,16 +419,18 @@ Partial Public Class frmMain
         Dim newFile As String = "5"
         ' A read-only scan can't be opened for ReadWrite by a user who is not root, so a PDF is
         ' made writable before the wait below.
-        If options.misc.autoEditPDFs AndAlso Path.GetExtension(file).ToLower = ".pdf" Then
+        If options.misc.autoEditPDFs AndAlso Path.GetExtension(file).ToLower = ".pdf" AndAlso IO.File.Exists(file) Then
             Dim info As New FileInfo(file)
             info.IsReadOnly = False
         End If
-        ' isFileInUse returns -1 (True) while the file cannot be opened, so this waits until the
-        ' scan can be opened. DoEvents keeps the form responsive, and other events can run during
-        ' the wait.
-        Do While isFileInUse(file) <> 0
+        ' isFileInUse returns -1 (True) while the file is in use, so this waits until the scan can
+        ' be opened. DoEvents keeps the form responsive, and other events can run during the wait.
+        ' A scan deleted or renamed meanwhile is not waited on, nor opened, which would make it
+        ' again as an empty file, nor moved.
+        Do While IO.File.Exists(file) AndAlso isFileInUse(file) <> 0
             Application.DoEvents()
         Loop
+        If Not IO.File.Exists(file) Then Return ""
         ' .xst files are never moved. They are deleted only when removeXST is set, and the
         ' comparison ignores case.
         If Path.GetExtension(file).ToLower() = ".xst" Then

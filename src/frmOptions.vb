@@ -62,10 +62,11 @@ Public Class frmOptions
         ' populate the linked programs list box with the available programs
         If frmMain.options.programs IsNot Nothing Then
             For a As Integer = 0 To frmMain.options.programs.Length - 1
-                ' A desc that was never set is Nothing, and VB compares Nothing equal to "", so
-                ' unset slots get no row. The other handlers use a list index directly as an index
+                ' A desc that was never set is Nothing, and VB compares Nothing equal to "", so the
+                ' spare slot that Add leaves at the end gets no row. A program whose description was
+                ' cleared keeps its row, as the other handlers use a list index directly as an index
                 ' into programs.
-                If frmMain.options.programs(a).desc <> "" Then
+                If frmMain.options.programs(a).desc <> "" OrElse a < frmMain.options.programs.Length - 1 Then
                     ' we have a program (someone will update to +-ing programs one day...) - NOTE - this makes it so there can be no empty program descriptions
                     lstLinkedPrograms.Items.Add(frmMain.options.programs(a).desc)
                 End If
@@ -129,33 +130,35 @@ Public Class frmOptions
             End If
             With frmMain.options
                 'dim the icon...
+                If picIcon.Image IsNot Nothing Then picIcon.Image.Dispose()
                 txtDesc.Text = .programs(lstLinkedPrograms.SelectedIndex).desc
                 txtCmd.Text = .programs(lstLinkedPrograms.SelectedIndex).cmd
                 txtExts.Text = Join(.programs(lstLinkedPrograms.SelectedIndex).exts, ",")
-                If .programs(lstLinkedPrograms.SelectedIndex).iconImage Then
-                    'load an actual icon from a file rather than dim'in from the app
-                    picIcon.Image = Image.FromFile(.programs(lstLinkedPrograms.SelectedIndex).icon)
-                Else
-                    Dim a As Integer
-                    ' For a quoted command the executable is the text between the opening quote
-                    ' and the next one, e.g. "C:\Tools\x.exe" %1 gives C:\Tools\x.exe.
-                    If .programs(lstLinkedPrograms.SelectedIndex).cmd.Substring(0, 1) = Chr(34) Then
-                        'look for the terminating quote mark (if we have one)
-                        a = .programs(lstLinkedPrograms.SelectedIndex).cmd.IndexOf(Chr(34), 1)
-                        'we need to grab the command out of the open string...
-                        picIcon.Image = Icon.ExtractAssociatedIcon(.programs(lstLinkedPrograms.SelectedIndex).cmd.Substring(1, a - 1)).ToBitmap
+                ' If no icon can be read, from the image, the program, an empty command or one
+                ' without its closing quote, the app's own icon is shown.
+                Try
+                    If .programs(lstLinkedPrograms.SelectedIndex).iconImage Then
+                        'load an actual icon from a file rather than dim'in from the app
+                        picIcon.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(.programs(lstLinkedPrograms.SelectedIndex).icon)))
                     Else
-                        'we should grab the executable from a standard commandline
-                        Try
-                            ' An unquoted command is taken up to its first space; if no icon can
-                            ' be read from that, the app's own icon is shown.
+                        Dim a As Integer
+                        ' For a quoted command the executable is the text between the opening quote
+                        ' and the next one, e.g. "C:\Tools\x.exe" %1 gives C:\Tools\x.exe.
+                        If .programs(lstLinkedPrograms.SelectedIndex).cmd.Substring(0, 1) = Chr(34) Then
+                            'look for the terminating quote mark (if we have one)
+                            a = .programs(lstLinkedPrograms.SelectedIndex).cmd.IndexOf(Chr(34), 1)
+                            'we need to grab the command out of the open string...
+                            picIcon.Image = Icon.ExtractAssociatedIcon(.programs(lstLinkedPrograms.SelectedIndex).cmd.Substring(1, a - 1)).ToBitmap
+                        Else
+                            'we should grab the executable from a standard commandline
+                            ' An unquoted command is taken up to its first space.
                             picIcon.Image = Icon.ExtractAssociatedIcon(Split(.programs(lstLinkedPrograms.SelectedIndex).cmd, " ")(0)).ToBitmap
-                        Catch
-                            'something didnt exist, so we'll just assume that its not there, and set the icon to the app icon
-                            picIcon.Image = Icon.ExtractAssociatedIcon(Application.ExecutablePath).ToBitmap()
-                        End Try
+                        End If
                     End If
-                End If
+                Catch
+                    'something didnt exist, so we'll just assume that its not there, and set the icon to the app icon
+                    picIcon.Image = Icon.ExtractAssociatedIcon(Application.ExecutablePath).ToBitmap()
+                End Try
             End With
 
         End If

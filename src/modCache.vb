@@ -141,12 +141,12 @@ Module modCache
                 Image = Bitmap.GetThumbnailImage(pageX, pageY, Nothing, IntPtr.Zero)
                 Image.Save(cacheFileName, System.Drawing.Imaging.ImageFormat.Gif)
                 Image.Dispose()
-
-                Acrobat.Close()
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(page)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(rectx)
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(Acrobat)
             End If
+            ' The document is closed whether or not the clipboard held the page's bitmap.
+            Acrobat.Close()
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(page)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(rectx)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(Acrobat)
         Catch ex As Exception
             createThumbnail = Nothing
         End Try

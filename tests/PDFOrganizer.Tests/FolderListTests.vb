@@ -16,6 +16,19 @@ Public Class FolderListTests
         Main.expFolders.ExpandANode(folder)
         Assert.That(Names(), [Is].EqualTo({"x.txt"}))
         Assert.That(Main.fsSelectedFolder.Filter, [Is].EqualTo("sub"))
+        Main.expFolders.ExpandANode(docs)
+        Main.expFolders.ExpandANode(folder)
+        Assert.That(Main.imgFileIconsL.Images.Count, [Is].EqualTo(1))
+    End Sub
+
+    <Test>
+    Public Sub SelectingAFileShowsItsSizeAboveTwoGigabytes()
+        Using big As New FileStream(Path.Combine(docs, "big.bin"), FileMode.Create)
+            big.SetLength(3000000000L)
+        End Using
+        StartProgram()
+        Item("big.bin").Selected = True
+        Assert.That(Main.statSize.Text, [Is].EqualTo("Size: 2861.02MB"))
     End Sub
 
     <Test>

@@ -22,6 +22,16 @@ Public Class MainWindowTests
     End Sub
 
     <Test>
+    Public Sub StartsWithoutTheScansFolderOrALinkedProgramsFile()
+        ' Without the tray warning, a start that fails closes the window at once.
+        StartProgram("<Misc><ShowSystrayWarning>False</ShowSystrayWarning></Misc>" &
+                     "<ScansFrom>" & Path.Combine(root, "unplugged") & "</ScansFrom><LinkedPrograms><count>1</count>" &
+                     "<description0>Gone</description0><command0>""" & Path.Combine(root, "gone") & """ %1</command0></LinkedPrograms>")
+        Assert.That(Main.Visible)
+        Assert.That(Main.toolbar.Items(3).Image, [Is].Not.Null)
+    End Sub
+
+    <Test>
     Public Sub ClosingTheWindowWarnsAndHidesToTheTrayWhoseShowBringsItBack()
         StartProgram()
         Answer("OK")
@@ -43,6 +53,15 @@ Public Class MainWindowTests
         Assert.That(saved, [Does].Contain("<ScansTo>" & docs & "</ScansTo>"))
         Assert.That(saved, [Does].Contain("<count>1</count>"))
         Assert.That(saved, [Does].Contain("<description0>Viewer</description0>"))
+    End Sub
+
+    <Test>
+    Public Sub AShutdownExitsAndWritesTheOptions()
+        StartProgram("<Misc><ShowSystrayWarning>False</ShowSystrayWarning></Misc>")
+        Dim closing As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+        GetType(Form).GetMethod("OnFormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {closing})
+        Assert.That(closing.Cancel, [Is].False)
+        Assert.That(File.ReadAllText(OptionsFile), [Does].Contain("PDF Organizer v1.0"))
     End Sub
 
     <Test>

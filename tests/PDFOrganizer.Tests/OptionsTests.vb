@@ -63,6 +63,26 @@ Public Class OptionsTests
     End Sub
 
     <Test>
+    Public Sub EachProgramHasItsRowWhoseSelectionShowsItWhateverItsCommand()
+        StartProgram("<Misc><ShowSystrayWarning>False</ShowSystrayWarning></Misc><LinkedPrograms><count>4</count>" &
+            "<description0>A</description0><command0>""" & Path.Combine(root, "gone") & """ %1</command0>" &
+            "<description1></description1><command1>viewer %1</command1>" &
+            "<description2>C</description2><command2>""viewer %1</command2>" &
+            "<description3>D</description3><command3></command3></LinkedPrograms>")
+        Dim shown As New List(Of String)
+        WhenShown(Dialog,
+            Sub()
+                For row As Integer = 0 To Dialog.lstLinkedPrograms.Items.Count - 1
+                    Dialog.lstLinkedPrograms.SelectedIndex = row
+                    shown.Add(Dialog.txtDesc.Text & ":" & (Dialog.picIcon.Image IsNot Nothing))
+                Next
+                Dialog.btnOptionsCancel.PerformClick()
+            End Sub)
+        Main.OptionsToolStripMenuItem.PerformClick()
+        Assert.That(shown, [Is].EqualTo({"A:True", ":True", "C:True", "D:True"}))
+    End Sub
+
+    <Test>
     Public Sub CancelChangesNothing()
         StartProgram(TwoPrograms)
         WhenShown(Dialog,

@@ -37,4 +37,22 @@ Public Class ScanTests
         Assert.That(Files(docs), [Is].Empty)
         Assert.That(answered, [Is].Empty)
     End Sub
+
+    <Test>
+    Public Sub AScanDeletedWhileItIsInUseIsNotMoved()
+        Dim scan As String = MakeFile("scan.pdf", scans)
+        Dim held As New FileStream(scan, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+        Dim timer As New Timer()
+        timer.Interval = 300
+        AddHandler timer.Tick,
+            Sub()
+                timer.Stop()
+                held.Close()
+                File.Delete(scan)
+            End Sub
+        timer.Start()
+        StartProgram()
+        Assert.That(Files(docs), [Is].Empty)
+        Assert.That(Files(scans), [Is].Empty)
+    End Sub
 End Class
