@@ -417,12 +417,6 @@ Partial Public Class frmMain
         Dim appendix As Integer
         ' Without the filename prompt the scan keeps its name, numbered as on Automatic.
         Dim newFile As String = "5"
-        ' A read-only scan can't be opened for ReadWrite by a user who is not root, so a PDF is
-        ' made writable before the wait below.
-        If options.misc.autoEditPDFs AndAlso Path.GetExtension(file).ToLower = ".pdf" AndAlso IO.File.Exists(file) Then
-            Dim info As New FileInfo(file)
-            info.IsReadOnly = False
-        End If
         ' isFileInUse returns -1 (True) while the file is in use, so this waits until the scan can
         ' be opened. DoEvents keeps the form responsive, and other events can run during the wait.
         ' A scan deleted or renamed meanwhile is not waited on, nor opened, which would make it
@@ -459,6 +453,10 @@ Partial Public Class frmMain
             End If
             If newFile <> "2" Then
                 IO.File.Move(file, newFile)
+                If options.misc.autoEditPDFs AndAlso Path.GetExtension(newFile).ToLower = ".pdf" Then
+                    Dim info As New FileInfo(newFile)
+                    info.IsReadOnly = False
+                End If
                 ' A minimized window is restored maximized and put back in the taskbar once a scan
                 ' has been moved.
                 If WindowState = FormWindowState.Minimized Then
