@@ -44,7 +44,7 @@ Partial Class frmMain
         Me.conMain = New System.Windows.Forms.SplitContainer()
         Me.expFolders = New ExpTreeLib.ExpTree()
         Me.toolbar = New System.Windows.Forms.ToolStrip()
-        Me.ListCheckedFilesMenuItem = New System.Windows.Forms.ToolStripLabel()
+        Me.ListCheckedFilesLabel = New System.Windows.Forms.ToolStripLabel()
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.CheckAllFilesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UncheckAllFilesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -384,19 +384,19 @@ Partial Class frmMain
         'toolbar
         '
         Me.toolbar.ImageScalingSize = New System.Drawing.Size(32, 32)
-        Me.toolbar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ListCheckedFilesMenuItem, Me.ToolStripDropDownButton1, Me.ToolStripSplitButton1})
+        Me.toolbar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ListCheckedFilesLabel, Me.ToolStripDropDownButton1, Me.ToolStripSplitButton1})
         Me.toolbar.Location = New System.Drawing.Point(0, 0)
         Me.toolbar.Name = "toolbar"
         Me.toolbar.Size = New System.Drawing.Size(532, 39)
         Me.toolbar.TabIndex = 2
         Me.toolbar.Text = "ToolStrip1"
         '
-        'ListCheckedFilesMenuItem
+        'ListCheckedFilesLabel
         '
-        Me.ListCheckedFilesMenuItem.IsLink = True
-        Me.ListCheckedFilesMenuItem.Name = "ListCheckedFilesMenuItem"
-        Me.ListCheckedFilesMenuItem.Size = New System.Drawing.Size(81, 36)
-        Me.ListCheckedFilesMenuItem.Text = "0 Files Checked"
+        Me.ListCheckedFilesLabel.IsLink = True
+        Me.ListCheckedFilesLabel.Name = "ListCheckedFilesLabel"
+        Me.ListCheckedFilesLabel.Size = New System.Drawing.Size(81, 36)
+        Me.ListCheckedFilesLabel.Text = "0 Files Checked"
         '
         'ToolStripDropDownButton1
         '

@@ -216,7 +216,7 @@ Partial Public Class frmMain
 
     Private Sub lstFiles_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles lstFiles.ItemChecked
         ' Counts checked items, not selected ones.
-        ListCheckedFilesMenuItem.Text = lstFiles.CheckedItems.Count & " Files Checked"
+        ListCheckedFilesLabel.Text = lstFiles.CheckedItems.Count & " Files Checked"
     End Sub
     Private Sub lstFiles_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lstFiles.ItemDrag
         ' With no selection the upper bound is -1, which gives an empty array.
@@ -232,21 +232,21 @@ Partial Public Class frmMain
             statModified.Text = "Modified: " & lstFiles.SelectedItems(0).SubItems("modified").Text
             statCreated.Text = "Created: " & lstFiles.SelectedItems(0).SubItems("created").Text
             ' A Long holds the byte count of a file of 2 GB or more.
-            Dim thing As Long = lstFiles.SelectedItems(0).SubItems("size").Text
-            Dim stringing As String
-            If thing < 1000 Then
-                stringing = thing & "B"
-            ElseIf thing >= 1000 And thing < 1000000 Then
+            Dim lngSize As Long = lstFiles.SelectedItems(0).SubItems("size").Text
+            Dim strSize As String
+            If lngSize < 1000 Then
+                strSize = lngSize & "B"
+            ElseIf lngSize >= 1000 And lngSize < 1000000 Then
                 ' Divides by 1024 and rounds to two decimals. For example, 1500 gives 146.48,
                 ' which CInt turns into 146, shown as "1.46KB". Values from 1000 to 1023 show
                 ' below 1KB, such as "0.98KB".
-                stringing = (CInt(thing / (1024) * 100) / 100) & "KB"
+                strSize = (CInt(lngSize / (1024) * 100) / 100) & "KB"
             Else
                 ' For example, 2,500,000 / 1,048,576 * 100 = 238.4, which becomes 238, shown as
                 ' "2.38MB".
-                stringing = (CInt(thing / (1024 * 1024) * 100) / 100) & "MB"
+                strSize = (CInt(lngSize / (1024 * 1024) * 100) / 100) & "MB"
             End If
-            statSize.Text = "Size: " & stringing
+            statSize.Text = "Size: " & strSize
             statName.Text = lstFiles.SelectedItems(0).Text
         Else
             statModified.Text = ""
@@ -579,7 +579,7 @@ Partial Public Class frmMain
     ''' Lists the checked files in frmCheckedFiles, in the same order, and unchecks in the list each
     ''' file the user unchecked there.
     ''' </summary>
-    Private Sub ListCheckedFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListCheckedFilesToolStripMenuItem.Click, ShowChekedFilesToolStripMenuItem.Click, CheckedDocumentsToolStripMenuItem.Click, ListCheckedFilesMenuItem.Click
+    Private Sub ListCheckedFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListCheckedFilesToolStripMenuItem.Click, ShowChekedFilesToolStripMenuItem.Click, CheckedDocumentsToolStripMenuItem.Click, ListCheckedFilesLabel.Click
         Dim checkedFiles(lstFiles.CheckedItems.Count - 1) As ListViewItem
         lstFiles.CheckedItems.CopyTo(checkedFiles, 0)
         If frmCheckedFiles.ShowDialog() = DialogResult.OK Then

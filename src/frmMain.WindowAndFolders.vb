@@ -267,11 +267,11 @@ Partial Public Class frmMain
                         If strResult = "5" Then
                             ' Numbering starts at 0 and takes the first free suffix. With scan.pdf
                             ' and scan (0).pdf present, the file becomes scan (1).pdf.
-                            Dim dblCount As Integer = 0
-                            While File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(intI)) & " (" & dblCount & ")" & Path.GetExtension(files(intI)))
-                                dblCount = dblCount + 1
+                            Dim appendix As Integer = 0
+                            While File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(intI)) & " (" & appendix & ")" & Path.GetExtension(files(intI)))
+                                appendix = appendix + 1
                             End While
-                            strResult = expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(intI)) & " (" & dblCount & ")" & Path.GetExtension(files(intI))
+                            strResult = expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(intI)) & " (" & appendix & ")" & Path.GetExtension(files(intI))
                         End If
                         If strResult <> "2" Then
                             File.Move(files(intI), strResult)

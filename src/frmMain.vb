@@ -8,10 +8,7 @@ Partial Public Class frmMain
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents statName As System.Windows.Forms.ToolStripStatusLabel
-    ''' <summary>
-    ''' This is a ToolStripLabel, not a menu item, so it has no drop-down items.
-    ''' </summary>
-    Friend WithEvents ListCheckedFilesMenuItem As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents ListCheckedFilesLabel As System.Windows.Forms.ToolStripLabel
     Friend WithEvents RefreshThumbnailToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents SplitDocumentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

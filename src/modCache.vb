@@ -83,11 +83,11 @@ Module modCache
         End If
     End Function
     Public Function createThumbnail(ByVal file As String, Optional ByVal cacheFile As String = "") As Drawing.Image
-        Dim Acrobat As Object
+        Dim pdf As Object
         Dim page As Object
         Dim rectx As Object
         Dim pageSize As Object
-        Dim doo As System.Windows.Forms.IDataObject
+        Dim clipboardData As System.Windows.Forms.IDataObject
         Dim fileName, cacheFileName As String
 
         ' This must build the same name as getThumbnail, or lookups will never find what is
@@ -107,13 +107,13 @@ Module modCache
             fileName = file
             cacheFileName = cacheFile
 
-            Acrobat = CreateObject("AcroExch.PDDoc")
+            pdf = CreateObject("AcroExch.PDDoc")
 
-            Dim res As Integer = Acrobat.Open(fileName)
+            Dim res As Integer = pdf.Open(fileName)
             If res = 0 Then Throw New System.IO.FileNotFoundException
-            Dim pageCount As Integer = Acrobat.GetNumPages
+            Dim pageCount As Integer = pdf.GetNumPages
 
-            page = Acrobat.AcquirePage(0)
+            page = pdf.AcquirePage(0)
             pageSize = page.GetSize
             rectx = CreateObject("AcroExch.Rect")
             rectx.Left = 0
@@ -125,10 +125,10 @@ Module modCache
             ' the user had copied.
             page.CopyToClipboard(rectx, 0, 0, 100)
 
-            doo = Clipboard.GetDataObject()
-            If doo.GetDataPresent(System.Windows.Forms.DataFormats.Bitmap) Then
-                Dim Bitmap As System.Drawing.Bitmap = doo.GetData(System.Windows.Forms.DataFormats.Bitmap)
-                Dim Image As Image
+            clipboardData = Clipboard.GetDataObject()
+            If clipboardData.GetDataPresent(System.Windows.Forms.DataFormats.Bitmap) Then
+                Dim pageBitmap As System.Drawing.Bitmap = clipboardData.GetData(System.Windows.Forms.DataFormats.Bitmap)
+                Dim thumbnail As Image
                 Dim pageX, pageY As Integer
                 ' Portrait pages get 94x128; the XOR swap gives 128x94 for landscape pages.
                 pageY = 128
@@ -138,15 +138,15 @@ Module modCache
                     pageY = pageX Xor pageY
                     pageX = pageX Xor pageY
                 End If
-                Image = Bitmap.GetThumbnailImage(pageX, pageY, Nothing, IntPtr.Zero)
-                Image.Save(cacheFileName, System.Drawing.Imaging.ImageFormat.Gif)
-                Image.Dispose()
+                thumbnail = pageBitmap.GetThumbnailImage(pageX, pageY, Nothing, IntPtr.Zero)
+                thumbnail.Save(cacheFileName, System.Drawing.Imaging.ImageFormat.Gif)
+                thumbnail.Dispose()
             End If
             ' The document is closed whether or not the clipboard held the page's bitmap.
-            Acrobat.Close()
+            pdf.Close()
             System.Runtime.InteropServices.Marshal.ReleaseComObject(page)
             System.Runtime.InteropServices.Marshal.ReleaseComObject(rectx)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(Acrobat)
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(pdf)
         Catch ex As Exception
             createThumbnail = Nothing
         End Try

@@ -17,17 +17,17 @@ Public Class CheckedFilesTests
         StartWithFiles()
         Main.CheckAllFilesToolStripMenuItem.PerformClick()
         Assert.That(Checked(), [Is].EqualTo({"a.txt", "b.txt", "c.txt"}))
-        Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("3 Files Checked"))
+        Assert.That(Main.ListCheckedFilesLabel.Text, [Is].EqualTo("3 Files Checked"))
         Item("b.txt").Selected = True
         Main.UncheckAllSelectedFilesToolStripMenuItem.PerformClick()
         Assert.That(Checked(), [Is].EqualTo({"a.txt", "c.txt"}))
         Main.UncheckAllToolStripMenuItem.PerformClick()
         Assert.That(Checked(), [Is].Empty)
-        Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("0 Files Checked"))
+        Assert.That(Main.ListCheckedFilesLabel.Text, [Is].EqualTo("0 Files Checked"))
         Item("c.txt").Selected = True
         Main.CheckAllSelectedFilesToolStripMenuItem1.PerformClick()
         Assert.That(Checked(), [Is].EqualTo({"b.txt", "c.txt"}))
-        Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("2 Files Checked"))
+        Assert.That(Main.ListCheckedFilesLabel.Text, [Is].EqualTo("2 Files Checked"))
     End Sub
 
     <Test>
@@ -48,7 +48,7 @@ Public Class CheckedFilesTests
         Item("a.txt").Checked = True
         Item("c.txt").Checked = True
         Answer("Cancel")
-        Main.ListCheckedFilesMenuItem.PerformClick()
+        Main.ListCheckedFilesLabel.PerformClick()
         Assert.That(Checked(), [Is].EqualTo({"a.txt", "c.txt"}))
         Dim dialog As frmCheckedFiles = PDF_Organizer.My.MyProject.Forms.frmCheckedFiles
         WhenShown(dialog,
@@ -58,6 +58,6 @@ Public Class CheckedFilesTests
             End Sub)
         Main.CheckedDocumentsToolStripMenuItem.PerformClick()
         Assert.That(Checked(), [Is].EqualTo({"a.txt"}))
-        Assert.That(Main.ListCheckedFilesMenuItem.Text, [Is].EqualTo("1 Files Checked"))
+        Assert.That(Main.ListCheckedFilesLabel.Text, [Is].EqualTo("1 Files Checked"))
     End Sub
 End Class
