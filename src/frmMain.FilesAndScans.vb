@@ -24,18 +24,17 @@ Partial Public Class frmMain
                         Dim newFile As String = ""
                         Me.Activate()
                         newFile = showFileDialog("A file already exists with that name.  What would you like to call this new file instead?", "Are you sure you want to cancel moving the file?", expFolders.SelectedItem.Path, Path.GetFileName(filenames(count)), filenames(count), True, True)
-                        ' "5" is DialogResult.Ignore. Numbering starts at 0, so a clash on
-                        ' "scan.pdf" gives "scan (0).pdf", then "scan (1).pdf" if that also
-                        ' exists.
-                        If newFile = "5" Then
+                        ' Numbering starts at 0, so a clash on "scan.pdf" gives "scan (0).pdf",
+                        ' then "scan (1).pdf" if that also exists.
+                        If newFile = CStr(DialogResult.Ignore) Then
                             Dim appendix As Integer = 0
                             Do While (File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(filenames(count)) & " (" & appendix & ")" & Path.GetExtension(filenames(count))) = True)
                                 appendix += 1
                             Loop
                             newFile = expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(filenames(count)) & " (" & appendix & ")" & Path.GetExtension(filenames(count))
                         End If
-                        ' "2" is DialogResult.Cancel, so the dropped file is left where it is.
-                        If newFile <> "2" Then
+                        ' On Cancel the dropped file is left where it is.
+                        If newFile <> CStr(DialogResult.Cancel) Then
                             File.Move(filenames(count), newFile)
                         End If
                     Else
@@ -103,7 +102,7 @@ Partial Public Class frmMain
                         If File.Exists(expFolders.SelectedItem.Path & "\" & files(fileIndex)) Then
                             Me.Activate()
                             newFile = showFileDialog("A file already exists with that name.  What would you like to call this new file instead?", "Are you sure you want to cancel moving this file?", expFolders.SelectedItem.Path, Path.GetFileName(files(fileIndex)), "", True, True)
-                            If newFile = "5" Then
+                            If newFile = CStr(DialogResult.Ignore) Then
                                 Dim appendix As Integer = 0
                                 Do While (File.Exists(expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(fileIndex)) & " (" & appendix & ")" & Path.GetExtension(files(fileIndex))) = True)
                                     appendix += 1
@@ -113,7 +112,7 @@ Partial Public Class frmMain
                         Else
                             newFile = expFolders.SelectedItem.Path & "\" & files(fileIndex)
                         End If
-                        If newFile <> "2" Then
+                        If newFile <> CStr(DialogResult.Cancel) Then
                             ' Requests file n through the COM interface, because the managed
                             ' GetData has no way to pass an item index.
                             contentStream = getDragDropOutlookFile(fileIndex - 1, e.Data)
@@ -416,7 +415,7 @@ Partial Public Class frmMain
     Public Function newScanFound(ByVal file As String) As String
         Dim appendix As Integer
         ' Without the filename prompt the scan keeps its name, numbered as on Automatic.
-        Dim newFile As String = "5"
+        Dim newFile As String = CStr(DialogResult.Ignore)
         ' isFileInUse returns -1 (True) while the file is in use, so this waits until the scan can
         ' be opened. DoEvents keeps the form responsive, and other events can run during the wait.
         ' A scan deleted or renamed meanwhile is not waited on, nor opened, which would make it
@@ -438,8 +437,8 @@ Partial Public Class frmMain
                 modCache.removeCacheFile(file)
                 newFile = showFileDialog("What would you like to name the new scan?", "Are you sure you want to cancel moving the new scan?", options.scansTo, Path.GetFileName(file), file, True, True)
             End If
-            If newFile = "5" Then
-                ' "5" keeps the original name unless it clashes in scansTo. Only then does it use
+            If newFile = CStr(DialogResult.Ignore) Then
+                ' Ignore keeps the original name unless it clashes in scansTo. Only then does it use
                 ' the "name (n).ext" numbering.
                 If IO.File.Exists(options.scansTo & "\" & Path.GetFileName(file)) Then
                     appendix = 0
@@ -451,7 +450,7 @@ Partial Public Class frmMain
                     newFile = options.scansTo & "\" & Path.GetFileName(file)
                 End If
             End If
-            If newFile <> "2" Then
+            If newFile <> CStr(DialogResult.Cancel) Then
                 IO.File.Move(file, newFile)
                 If options.misc.autoEditPDFs AndAlso Path.GetExtension(newFile).ToLower = ".pdf" Then
                     Dim info As New FileInfo(newFile)
@@ -488,9 +487,9 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Fills the shared default instance of frmFileDialog, so every setting is written on each
     ''' call, because values from the previous call stay on the form. On OK it returns path &amp;
-    ''' "\" &amp; name, which always has a backslash and so can never equal "2" or "5". Any other
-    ''' result comes back as the DialogResult's number: "2" is Cancel and "5" is Ignore, and callers
-    ''' test those strings.
+    ''' "\" &amp; name, which always has a backslash and so can never equal a DialogResult's number.
+    ''' Any other result comes back as that number, which callers test as CStr(DialogResult.Cancel)
+    ''' or CStr(DialogResult.Ignore).
     ''' </summary>
     Public Function showFileDialog(ByVal prompt As String, ByVal cancelWarning As String, ByVal path As String, ByVal file As String, Optional ByVal thumbnail As String = "", Optional ByVal validateFile As Boolean = False, Optional ByVal usePathToValidate As Boolean = False, Optional ByVal justConfirm As Boolean = False) As String
         My.Forms.frmFileDialog.lblFileDialogPrompt.Text = prompt
@@ -704,7 +703,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
         Dim newFile As String = showFileDialog("What would you like to call the merged document?", "", expFolders.SelectedItem.Path, "Merged.pdf", "", True, True)
-        If newFile = "2" Then Exit Sub
+        If newFile = CStr(DialogResult.Cancel) Then Exit Sub
         Try
             Dim merged As Object = CreateObject("AcroExch.PDDoc")
             merged.Create()
@@ -753,7 +752,7 @@ Partial Public Class frmMain
         If lstFiles.SelectedItems.Count = 0 Then Exit Sub
         Dim strFile As String = lstFiles.SelectedItems(0).Tag
         Dim newFile As String = showFileDialog("What would you like to call the copy?", "", expFolders.SelectedItem.Path, Path.GetFileName(strFile), "", True, True)
-        If newFile <> "2" Then
+        If newFile <> CStr(DialogResult.Cancel) Then
             File.Copy(strFile, newFile)
         End If
     End Sub
@@ -778,9 +777,9 @@ Partial Public Class frmMain
                 If File.Exists(newFile) Then
                     Me.Activate()
                     newFile = showFileDialog("A file already exists with that name.  What would you like to call this new file instead?", "Are you sure you want to cancel copying the file?", expFolders.SelectedItem.Path, Path.GetFileName(strFile), "", True, True)
-                    If newFile = "5" Then newFile = numberedName(strFile, expFolders.SelectedItem.Path)
+                    If newFile = CStr(DialogResult.Ignore) Then newFile = numberedName(strFile, expFolders.SelectedItem.Path)
                 End If
-                If newFile <> "2" Then
+                If newFile <> CStr(DialogResult.Cancel) Then
                     File.Copy(strFile, newFile)
                 End If
             Next

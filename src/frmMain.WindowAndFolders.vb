@@ -264,7 +264,7 @@ Partial Public Class frmMain
                         Dim strResult As String = ""
                         Me.Activate()
                         strResult = showFileDialog("A file already exists with that name.  What would you like to call this new file instead?", "Are you sure you want to cancel moving the file?", expFolders.SelectedItem.Path, Path.GetFileName(files(intI)), files(intI), True, True, False)
-                        If strResult = "5" Then
+                        If strResult = CStr(DialogResult.Ignore) Then
                             ' Numbering starts at 0 and takes the first free suffix. With scan.pdf
                             ' and scan (0).pdf present, the file becomes scan (1).pdf.
                             Dim appendix As Integer = 0
@@ -273,7 +273,7 @@ Partial Public Class frmMain
                             End While
                             strResult = expFolders.SelectedItem.Path & "\" & Path.GetFileNameWithoutExtension(files(intI)) & " (" & appendix & ")" & Path.GetExtension(files(intI))
                         End If
-                        If strResult <> "2" Then
+                        If strResult <> CStr(DialogResult.Cancel) Then
                             File.Move(files(intI), strResult)
                         End If
                     Else
