@@ -84,10 +84,10 @@ Partial Public Class frmMain
 
                     Dim contentStream As MemoryStream
                     Dim allBytes() As Byte
-                    contentStream = CType(e.Data.GetData("FileContents", True), MemoryStream)
-                    ReDim allBytes(CType(contentStream.Length, Integer))
+                    contentStream = e.Data.GetData("FileContents", True)
+                    ReDim allBytes(contentStream.Length)
                     contentStream.Position = 0
-                    contentStream.Read(allBytes, 0, CType(contentStream.Length, Integer))
+                    contentStream.Read(allBytes, 0, contentStream.Length)
 
                     ' ----- Filecontents is the directory of an Outlook folder
                     'write all files into the memoryStream
@@ -187,7 +187,7 @@ Partial Public Class frmMain
                 dataStream.Read(allBytes, 1024, ptr)
                 bytesRead = Marshal.PtrToStructure(ptr, GetType(UInt32))
                 If bytesRead <> 0 Then
-                    outputStream.Write(allBytes, 0, CType(bytesRead, Integer))
+                    outputStream.Write(allBytes, 0, bytesRead)
                 End If
             Loop While bytesRead <> 0
         Finally
@@ -314,8 +314,6 @@ Partial Public Class frmMain
             expFolders.RefreshTree(Nothing)
             AddHandler expFolders.ExpTreeNodeSelected, AddressOf expFolders_ExpTreeNodeSelected
         Else
-            Dim modified As String = File.GetLastWriteTime(e.FullPath).ToString()
-            Dim created As String = File.GetCreationTime(e.FullPath).ToString()
             Dim lstViewItem As ListViewItem
             ' Called before Items.Add, which uses e.FullPath as the image key.
             AddImages(e.FullPath)
@@ -327,8 +325,8 @@ Partial Public Class frmMain
             lstViewItem.Tag = e.FullPath
             ' These sub-item names are the keys read in lstFiles_ItemSelectionChanged. "size" is
             ' stored as a byte count.
-            lstViewItem.SubItems.Add(modified).Name = "modified"
-            lstViewItem.SubItems.Add(created).Name = "created"
+            lstViewItem.SubItems.Add(File.GetLastWriteTime(e.FullPath).ToString()).Name = "modified"
+            lstViewItem.SubItems.Add(File.GetCreationTime(e.FullPath).ToString()).Name = "created"
             lstViewItem.SubItems.Add(New FileInfo(e.FullPath).Length).Name = "size"
         End If
     End Sub

@@ -57,7 +57,6 @@ Partial Public Class frmMain
             Next
             'load toolbar buttons
             Dim toolButton As ToolStripItem
-            Dim intTmp As Integer
             For intI = 0 To options.programs.Length - 1
                 If options.programs(intI).desc <> "" Then
                     ' Only programs with a description get a button. Tag holds the index into
@@ -75,8 +74,7 @@ Partial Public Class frmMain
                             ' For "C:\a b\x.exe" /p the closing quote is at 12, so Substring(1, 11)
                             ' gives C:\a b\x.exe.
                             If options.programs(intI).cmd.Chars(0) = Chr(34) Then
-                                intTmp = options.programs(intI).cmd.IndexOf(Chr(34), 1)
-                                toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, intTmp - 1)).ToBitmap
+                                toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, options.programs(intI).cmd.IndexOf(Chr(34), 1) - 1)).ToBitmap
                             Else
                                 ' An unquoted command uses the text before the first space.
                                 toolButton.Image = Icon.ExtractAssociatedIcon(Split(options.programs(intI).cmd, " ")(0)).ToBitmap
@@ -192,7 +190,6 @@ Partial Public Class frmMain
 
         'load toolbar buttons
         Dim toolButton As ToolStripItem
-        Dim intTmp As Integer
         For intI As Integer = 0 To options.programs.Length - 1
             If options.programs(intI).desc <> "" Then
                 toolButton = toolbar.Items.Add("", Nothing, AddressOf toolbarClicked)
@@ -203,8 +200,7 @@ Partial Public Class frmMain
                         toolButton.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(options.programs(intI).icon)))
                     Else
                         If options.programs(intI).cmd.Chars(0) = Chr(34) Then
-                            intTmp = options.programs(intI).cmd.IndexOf(Chr(34), 1)
-                            toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, intTmp - 1)).ToBitmap
+                            toolButton.Image = Icon.ExtractAssociatedIcon(options.programs(intI).cmd.Substring(1, options.programs(intI).cmd.IndexOf(Chr(34), 1) - 1)).ToBitmap
                         Else
                             toolButton.Image = Icon.ExtractAssociatedIcon(Split(options.programs(intI).cmd, " ")(0)).ToBitmap
                         End If
@@ -344,13 +340,11 @@ Partial Public Class frmMain
         End If
         ' Images are keyed by full path, so two folders never share an entry. Choosing a folder
         ' clears them.
-        imgFileIconsL.Images.Add(strFileName.ToString, imgIcon)
+        imgFileIconsL.Images.Add(strFileName, imgIcon)
 
     End Sub
     Sub showFiles()
         Dim strFiles As String()
-        Dim strTmpModified As String
-        Dim strTmpCreated As String
         Dim strFolder As String = expFolders.SelectedItem.Path
         If strFolder IsNot Nothing Then
             If Directory.Exists(strFolder) Then
@@ -364,14 +358,12 @@ Partial Public Class frmMain
                     lstFiles.LargeImageList = Nothing
                     For Each strFile In strFiles
                         intCount = intCount + 1
-                        strTmpModified = File.GetLastWriteTime(strFile).ToString
-                        strTmpCreated = File.GetCreationTime(strFile).ToString
                         'Adds a new item in the list view width the general icon
                         flv = lstFiles.Items.Add(Path.GetFileName(strFile), -1)
                         flv.Name = flv.Text
                         flv.Tag = strFile
-                        flv.SubItems.Add(strTmpModified).Name = "modified"
-                        flv.SubItems.Add(strTmpCreated).Name = "created"
+                        flv.SubItems.Add(File.GetLastWriteTime(strFile).ToString).Name = "modified"
+                        flv.SubItems.Add(File.GetCreationTime(strFile).ToString).Name = "created"
                         flv.SubItems.Add(New FileInfo(strFile).Length).Name = "size"
 
                         ' Progress is a percentage of files handled, capped at 100. For 3 of 4

@@ -88,7 +88,6 @@ Module modCache
         Dim rectx As Object
         Dim pageSize As Object
         Dim clipboardData As System.Windows.Forms.IDataObject
-        Dim fileName, cacheFileName As String
 
         ' This must build the same name as getThumbnail, or lookups will never find what is
         ' written here.
@@ -104,14 +103,9 @@ Module modCache
             MkDir(IO.Path.GetDirectoryName(cacheFile))
         End If
         Try
-            fileName = file
-            cacheFileName = cacheFile
-
             pdf = CreateObject("AcroExch.PDDoc")
 
-            Dim res As Integer = pdf.Open(fileName)
-            If res = 0 Then Throw New System.IO.FileNotFoundException
-            Dim pageCount As Integer = pdf.GetNumPages
+            If pdf.Open(file) = 0 Then Throw New System.IO.FileNotFoundException
 
             page = pdf.AcquirePage(0)
             pageSize = page.GetSize
@@ -139,7 +133,7 @@ Module modCache
                     pageX = pageX Xor pageY
                 End If
                 thumbnail = pageBitmap.GetThumbnailImage(pageX, pageY, Nothing, IntPtr.Zero)
-                thumbnail.Save(cacheFileName, System.Drawing.Imaging.ImageFormat.Gif)
+                thumbnail.Save(cacheFile, System.Drawing.Imaging.ImageFormat.Gif)
                 thumbnail.Dispose()
             End If
             ' The document is closed whether or not the clipboard held the page's bitmap.
