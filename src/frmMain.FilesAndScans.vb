@@ -6,8 +6,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    'list view item sorter
-
 #Region "Form Events handlers"
     'tags: with the full path of the file
 

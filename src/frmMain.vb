@@ -68,22 +68,12 @@ Partial Public Class frmMain
     Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents PropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    ''' <summary>
-    ''' This is a public field, so any code holding the form can read or replace it without going
-    ''' through the form.
-    ''' </summary>
     Public options As OptionsType
 
     Public paddings As paddingType
 
-    ''' <summary>
-    ''' A single sorter instance is created with the form and reused for every sort of the list.
-    ''' </summary>
     Private lvwSubItemSorter As New ListViewSubItemSorter()
 
-    ''' <summary>
-    ''' This starts False, and only code that sets it explicitly changes it.
-    ''' </summary>
     Private seriouslyExit As Boolean = False
 
     ''' <summary>

@@ -67,7 +67,6 @@ Public Class frmOptions
                 ' cleared keeps its row, as the other handlers use a list index directly as an index
                 ' into programs.
                 If frmMain.options.programs(a).desc <> "" OrElse a < frmMain.options.programs.Length - 1 Then
-                    ' we have a program (someone will update to +-ing programs one day...) - NOTE - this makes it so there can be no empty program descriptions
                     lstLinkedPrograms.Items.Add(frmMain.options.programs(a).desc)
                 End If
             Next

@@ -1,5 +1,4 @@
 Imports PDF_Organizer.frmMain
-Imports PDF_Organizer.frmWelcome
 Imports System.Xml
 
 ''' <summary>
